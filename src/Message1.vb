@@ -5,10 +5,10 @@ Public Class Message1
     End Sub
 
     ''' <summary>
-    ''' Show does not wait, so this window closes as soon as Mssage opens.
+    ''' Show does not wait, so this window closes as soon as Message opens.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Mssage.Show()
+        Message.Show()
         Me.Close()
     End Sub
 

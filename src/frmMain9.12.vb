@@ -29,10 +29,10 @@ Partial Friend Class frmMain9
         Message.Label1.Text = "Operation reserved for the professional edition"
         Message.Label5.Text = " To command your professional edition. Just copy the text below and send it to the address: jmartin@mail.example : if this address is no longer valid please find the new one on my site. "
         Message.Button2.Text = "Close"
-        ' Mssage is the window Message1's second button opens, so it carries the same ordering
+        ' Message is the window Message1's second button opens, so it carries the same ordering
         ' text as Message.
-        Mssage.Label5.Text = " To command your professional edition. Just copy the text below and send it to the address: jmartin@mail.example : if this address is no longer valid please find the new one on my site. "
-        Mssage.Button2.Text = "Close"
+        Message.Label5.Text = " To command your professional edition. Just copy the text below and send it to the address: jmartin@mail.example : if this address is no longer valid please find the new one on my site. "
+        Message.Button2.Text = "Close"
         ABB.ToolStripLabel1.Text = "Show help windows"
         ABB.ToolStripLabel1.ToolTipText = "Show help windows"
         pointinfo.GroupBox3.Text = "   Physical measurement"

@@ -1,0 +1,17 @@
+''' <summary>
+''' Stage V window: the physical values of the two points clicked on OX and of the two clicked on
+''' OY, handed on to frmMain9.EchPhys2A.
+''' </summary>
+Public Class EchelPhys2
+    Private Sub EchelPhys2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        MdiParent = ABB
+    End Sub
+
+    ''' <summary>
+    ''' Only S1, S3, s6 and s8 enter the calculation; the other four arguments are passed as 0.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        frmMain9.EchPhys2A(Val(TextBox1.Text), 0, Val(TextBox2.Text), 0, 0, Val(TextBox3.Text), 0, Val(TextBox4.Text))
+        Me.Close()
+    End Sub
+End Class
