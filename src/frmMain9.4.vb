@@ -88,7 +88,7 @@ Partial Friend Class frmMain9
     End Sub
 
 
-    Private Sub PicMain_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles PicMain.DoubleClick
+    Private Sub PicMain_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
         Dim grPic As System.Drawing.Graphics = PicMain.CreateGraphics
         Dim GPath As New Drawing2D.GraphicsPath
         Dim GPath1 As New Drawing2D.GraphicsPath
@@ -136,7 +136,7 @@ Partial Friend Class frmMain9
 
     End Sub
 
-    Private Sub PicMain_MouseDown(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles PicMain.MouseDown
+    Private Sub PicMain_MouseDown(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
         ' MouseButtons.Left is &H100000, so Left gives 1, Right 2 and Middle 4.
         Dim Button As Short = eventArgs.Button \ &H100000
         ' Keys.Shift is &H10000, so Shift gives 1, Control 2 and Alt 4, summed when held together.
@@ -328,7 +328,7 @@ Partial Friend Class frmMain9
         Cursor = System.Windows.Forms.Cursors.Default
     End Sub
 
-    Private Sub PicMain_MouseMove(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles PicMain.MouseMove
+    Private Sub PicMain_MouseMove(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
         Dim Button As Short = eventArgs.Button \ &H100000
         Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
 
@@ -380,7 +380,7 @@ Partial Friend Class frmMain9
         End If
     End Sub
 
-    Private Sub PicMain_MouseUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles PicMain.MouseUp
+    Private Sub PicMain_MouseUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
         Dim Button As Short = eventArgs.Button \ &H100000
         Dim l As Object
         Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000

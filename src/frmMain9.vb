@@ -272,6 +272,24 @@ Partial Friend Class frmMain9 : Inherits System.Windows.Forms.Form
         InitializeComponent()
     End Sub
 
+    ''' <summary>
+    ''' Starts the program: the language of the checked VOLET button, the marker size, the frame
+    ''' handles, the serial, and the echo box's handler.
+    ''' </summary>
+    Private Sub frmMain9_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If VOLET.RadioButton1.Checked Then iLanguage = 2
+        If VOLET.RadioButton2.Checked Then iLanguage = 3
+        If VOLET.RadioButton3.Checked Then iLanguage = 1
+        ChooseLNG(iLanguage)
+        bWasLoaded = True
+        RecSiz()
+        RecInitialise()
+        sN()
+        TCN()
+        Ser = sSerial
+        AddHandler VOLET.Check1.CheckStateChanged, AddressOf Check1_CheckStateChanged
+    End Sub
+
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal Disposing As Boolean)
         ' Disposing is False when reached from the finalizer, and managed objects are touched only
