@@ -1,12 +1,18 @@
 Imports System.Collections.Concurrent
+Imports System.Linq
+Imports System.Reflection
 Imports System.Runtime.ExceptionServices
 Imports System.Threading
 
 ''' <summary>
 ''' Runs every step of the tests on one thread, the one that owns the program's default instances,
-''' with the program started there as My.Application starts it.
+''' with the program started afresh there as My.Application starts it. Modal windows are answered
+''' from a timer: a message box is closed and its text kept in Said; a file dialog gets the next
+''' name of FileNames typed in and its OK button pressed.
 ''' </summary>
 Friend Module Ui
+    Public ReadOnly Said As New List(Of String)
+    Public ReadOnly FileNames As New Queue(Of String)
     Private ReadOnly Work As New BlockingCollection(Of Action)
     Private ReadOnly Worker As Thread = StartWorker()
 
@@ -35,16 +41,99 @@ Friend Module Ui
         Dim failure As ExceptionDispatchInfo = Nothing
         Using done As New ManualResetEventSlim
             Work.Add(Sub()
+                         Dim answering As New System.Windows.Forms.Timer With {.Interval = 50}
+                         AddHandler answering.Tick, AddressOf AnswerModal
                          Try
-                             If App.ABB.Visible = False Then App.ABB.Show()
+                             Start()
+                             answering.Start()
                              action()
+                         Catch ex As TargetInvocationException
+                             failure = ExceptionDispatchInfo.Capture(ex.InnerException)
                          Catch ex As Exception
                              failure = ExceptionDispatchInfo.Capture(ex)
                          End Try
+                         answering.Dispose()
                          done.Set()
                      End Sub)
             done.Wait()
         End Using
         If failure IsNot Nothing Then failure.Throw()
     End Sub
+
+    ''' <summary>
+    ''' The first time ABB is shown; afterwards the windows' default instances are let go and ABB's
+    ''' Load runs again, so that each test starts from a new program.
+    ''' </summary>
+    Private Sub Start()
+        Said.Clear()
+        FileNames.Clear()
+        If Not App.ABB.Visible Then
+            App.ABB.Show()
+            ' Mono's ToolStripTextBox fails in its finalizer once the process is ending.
+            GC.SuppressFinalize(App.ABB.ToolStripTextBox1)
+            Exit Sub
+        End If
+        App.frmMain9 = Nothing
+        App.VOLET = Nothing
+        App.Message1 = Nothing
+        App.Message = Nothing
+        App.pointinfo = Nothing
+        App.EchelPhys2 = Nothing
+        App.AIDE = Nothing
+        App.frmMain8 = Nothing
+        Raise(App.ABB, "OnLoad", EventArgs.Empty)
+    End Sub
+
+    Private Sub AnswerModal(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+            Dim text = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+            If text IsNot Nothing Then
+                Said.Add(CStr(text.GetValue(f)))
+                f.Close()
+            ElseIf FileNames.Count = 0 Then
+                f.CancelButton.PerformClick()
+            Else
+                f.Controls.Cast(Of Control)().Last(Function(c) c.GetType() Is GetType(ComboBox)).Text = FileNames.Dequeue()
+                f.AcceptButton.PerformClick()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Raises a control's event as the user's action does, through its protected On… method.
+    ''' </summary>
+    Public Sub Raise(ByVal target As Control, ByVal method As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, New Object() {e})
+    End Sub
+
+    Public Sub Click(ByVal target As Control)
+        Raise(target, "OnClick", EventArgs.Empty)
+    End Sub
+
+    Public Sub Press(ByVal target As Control, ByVal x As Integer, ByVal y As Integer)
+        Raise(target, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, x, y, 0))
+    End Sub
+
+    Public Sub MoveTo(ByVal target As Control, ByVal x As Integer, ByVal y As Integer)
+        Raise(target, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, x, y, 0))
+    End Sub
+
+    Public Sub Release(ByVal target As Control, ByVal x As Integer, ByVal y As Integer)
+        Raise(target, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, x, y, 0))
+    End Sub
+
+    ''' <summary>
+    ''' A click on the picture: the button pressed and released at one place.
+    ''' </summary>
+    Public Sub ClickAt(ByVal target As Control, ByVal x As Integer, ByVal y As Integer)
+        Press(target, x, y)
+        Release(target, x, y)
+    End Sub
+
+    ''' <summary>
+    ''' A field of frmMain9 that its code keeps private (Dim), such as xPt or sFile.
+    ''' </summary>
+    Public Function Field(ByVal name As String) As Object
+        Return GetType(frmMain9).GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(App.frmMain9)
+    End Function
 End Module
