@@ -109,7 +109,7 @@ Partial Class EchelPhys2
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.TextBox4)
         Me.Controls.Add(Me.Label4)
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.Name = "EchelPhys2"
         Me.Text = "Valeurs physiques des points des axes"
         Me.ResumeLayout(False)

@@ -75,7 +75,7 @@ Partial Class Message
         Me.Controls.Add(Me.Label5)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.TextBox1)
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.Name = "Message"
         Me.Text = "Commander Telsaza Professionnel"
         Me.ResumeLayout(False)

@@ -45,7 +45,7 @@ Partial Class pointinfo
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(372, 62)
         Me.Controls.Add(Me.GroupBox3)
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.Name = "pointinfo"
         Me.Text = "Coordonnées physiques"
         Me.GroupBox3.ResumeLayout(False)
