@@ -2,7 +2,12 @@
 ''' Help pane: WebBrowser1 shows the page of each step and the contents page.
 ''' </summary>
 Public Class AIDE
-    Private Sub AIDE_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    ''' <summary>
+    ''' An MDI child of ABB from the start: Mono cannot make a window whose handle already exists,
+    ''' as in a Load handler, into one.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
         MdiParent = ABB
     End Sub
 End Class

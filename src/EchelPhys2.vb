@@ -3,7 +3,12 @@
 ''' OY, handed on to frmMain9.EchPhys2A.
 ''' </summary>
 Public Class EchelPhys2
-    Private Sub EchelPhys2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    ''' <summary>
+    ''' An MDI child of ABB from the start: Mono cannot make a window whose handle already exists,
+    ''' as in a Load handler, into one.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
         MdiParent = ABB
     End Sub
 

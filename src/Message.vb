@@ -2,6 +2,15 @@
 ''' Order window for the professional edition.
 ''' </summary>
 Public Class Message
+    ''' <summary>
+    ''' An MDI child of ABB from the start: Mono cannot make a window whose handle already exists,
+    ''' as in a Load handler, into one.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
+        MdiParent = ABB
+    End Sub
+
     Private Sub Message_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' ABB must be an MDI container; setting MdiParent to a form that is not one raises an
         ' error.
