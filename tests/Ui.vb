@@ -13,6 +13,10 @@ Imports System.Threading
 Friend Module Ui
     Public ReadOnly Said As New List(Of String)
     Public ReadOnly FileNames As New Queue(Of String)
+    ''' <summary>
+    ''' What Mono's Windows Forms caught on this thread (in a Load handler, for instance).
+    ''' </summary>
+    Private ReadOnly Thrown As New List(Of Exception)
     Private ReadOnly Work As New BlockingCollection(Of Action)
     Private ReadOnly Worker As Thread = StartWorker()
 
@@ -23,6 +27,7 @@ Friend Module Ui
                                 Next
                             End Sub)
         t.IsBackground = True
+        AddHandler Application.ThreadException, Sub(o, e) Thrown.Add(e.Exception)
         t.SetApartmentState(ApartmentState.STA)
         t.Start()
         Return t
@@ -47,6 +52,8 @@ Friend Module Ui
                              Start()
                              answering.Start()
                              action()
+                             Application.DoEvents()
+                             If Thrown.Count > 0 Then Throw Thrown(0)
                          Catch ex As TargetInvocationException
                              failure = ExceptionDispatchInfo.Capture(ex.InnerException)
                          Catch ex As Exception
@@ -67,8 +74,10 @@ Friend Module Ui
     Private Sub Start()
         Said.Clear()
         FileNames.Clear()
+        Thrown.Clear()
         If Not App.ABB.Visible Then
             App.ABB.Show()
+            Application.DoEvents()
             ' Mono's ToolStripTextBox fails in its finalizer once the process is ending.
             GC.SuppressFinalize(App.ABB.ToolStripTextBox1)
             Exit Sub
@@ -100,9 +109,11 @@ Friend Module Ui
     End Sub
 
     ''' <summary>
-    ''' Raises a control's event as the user's action does, through its protected On… method.
+    ''' Raises a control's event as the user's action does, through its protected On… method, once
+    ''' the window system's own events are handled.
     ''' </summary>
     Public Sub Raise(ByVal target As Control, ByVal method As String, ByVal e As EventArgs)
+        Application.DoEvents()
         target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, New Object() {e})
     End Sub
 
