@@ -1,5 +1,3 @@
-Imports System.Linq
-
 Public Class RuleTests
     ''' <summary>
     ''' A stage clicked before the one it needs shows its message and sets no stage flag.

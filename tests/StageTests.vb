@@ -1,7 +1,3 @@
-Imports System.Globalization
-Imports System.Linq
-Imports System.Text.RegularExpressions
-
 Public Class StageTests
     ''' <summary>
     ''' The reference points of stage IV: x = 0 at pixel 100 and 60 at pixel 700 on OX, y = 0 at

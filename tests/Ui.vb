@@ -1,9 +1,3 @@
-Imports System.Collections.Concurrent
-Imports System.Linq
-Imports System.Reflection
-Imports System.Runtime.ExceptionServices
-Imports System.Threading
-
 ''' <summary>
 ''' Runs every step of the tests on one thread, the one that owns the program's default instances,
 ''' with the program started afresh there as My.Application starts it. Modal windows are answered
