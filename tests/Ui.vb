@@ -96,6 +96,7 @@ Friend Module Ui
             ElseIf FileNames.Count = 0 Then
                 f.CancelButton.PerformClick()
             Else
+                ' Mono's file dialog: the file name box is its last plain combo box.
                 f.Controls.Cast(Of Control)().Last(Function(c) c.GetType() Is GetType(ComboBox)).Text = FileNames.Dequeue()
                 f.AcceptButton.PerformClick()
             End If
