@@ -9,7 +9,7 @@ Public Class FileSystemObject
     Public Shared MachineIdFile As String = "/etc/machine-id"
 
     Public Function GetDrive(ByVal DriveSpec As String) As Drive
-        Return New Drive(BitConverter.ToInt32(BitConverter.GetBytes(Convert.ToUInt32(Left(System.IO.File.ReadAllText(MachineIdFile), 8), 16)), 0))
+        Return New Drive(Convert.ToInt32(Left(System.IO.File.ReadAllText(MachineIdFile), 8), 16))
     End Function
 
     Public Class Drive
