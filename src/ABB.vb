@@ -81,8 +81,14 @@ Public Class ABB
 
         objImage_stream = New System.IO.FileStream(frmMain9.sFileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
 
-        VOLET.PicMain1.Image = Image.FromStream(objImage_stream)
-        objImage_stream.Close()
+        ' The picture is copied out of the stream, which can then be closed, even when reading fails.
+        Try
+            Using img As Image = Image.FromStream(objImage_stream)
+                VOLET.PicMain1.Image = New Bitmap(img)
+            End Using
+        Finally
+            objImage_stream.Close()
+        End Try
         ' Only the file name without folder or extension is kept, so "C:\pics\plan.wmf" becomes
         ' "plan", a path relative to the current directory. SaveFileDialog1 is never shown; it
         ' only holds this name.
@@ -100,8 +106,9 @@ Public Class ABB
 
             frmMain9.sFileName = SaveFileDialog1.FileName
             VOLET.PicMain1.Image.Save(frmMain9.sFileName, System.Drawing.Imaging.ImageFormat.Tiff)
-            frmMain9.PicMain.BackgroundImage = Image.FromFile(frmMain9.sFileName)
-            VOLET.PicMain1.BackgroundImage = Image.FromFile(frmMain9.sFileName)
+            ' Read through memory, so that the copy is not held open and can be deleted at the next open.
+            frmMain9.PicMain.BackgroundImage = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(frmMain9.sFileName)))
+            VOLET.PicMain1.BackgroundImage = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(frmMain9.sFileName)))
 
 
         Else
@@ -322,8 +329,13 @@ Public Class ABB
 
         objImage_stream = New System.IO.FileStream(frmMain9.sFileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
 
-        VOLET.PicMain1.Image = Image.FromStream(objImage_stream)
-        objImage_stream.Close()
+        Try
+            Using img As Image = Image.FromStream(objImage_stream)
+                VOLET.PicMain1.Image = New Bitmap(img)
+            End Using
+        Finally
+            objImage_stream.Close()
+        End Try
         SaveFileDialog1.FileName = System.IO.Path.GetFileNameWithoutExtension(frmMain9.sFileName)
 
         If OpenFileDialog1.FileName.EndsWith(".wmf") Then
@@ -334,8 +346,8 @@ Public Class ABB
 
             frmMain9.sFileName = SaveFileDialog1.FileName
             VOLET.PicMain1.Image.Save(frmMain9.sFileName, System.Drawing.Imaging.ImageFormat.Tiff)
-            frmMain9.PicMain.BackgroundImage = Image.FromFile(frmMain9.sFileName)
-            VOLET.PicMain1.BackgroundImage = Image.FromFile(frmMain9.sFileName)
+            frmMain9.PicMain.BackgroundImage = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(frmMain9.sFileName)))
+            VOLET.PicMain1.BackgroundImage = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(frmMain9.sFileName)))
 
 
         Else

@@ -224,8 +224,13 @@ Partial Friend Class frmMain9
             Me.Refresh()
             sFileName = OpenFileDialog.FileName
             f = New System.IO.FileStream(sFileName, FileMode.Open, FileAccess.Read)
-            VOLET.PicMain1.Image = System.Drawing.Image.FromStream(f)
-            f.Close()
+            Try
+                Using img As Image = System.Drawing.Image.FromStream(f)
+                    VOLET.PicMain1.Image = New Bitmap(img)
+                End Using
+            Finally
+                f.Close()
+            End Try
             SaveFileDialog.FileName = Path.GetFileNameWithoutExtension(sFileName)
             ' EndsWith here is case-sensitive, so a name ending in .WMF takes the other branch.
             If OpenFileDialog.FileName.EndsWith(".wmf") Then
@@ -235,10 +240,11 @@ Partial Friend Class frmMain9
                 sFileName = SaveFileDialog.FileName
 
                 VOLET.PicMain1.Image.Save(sFileName, System.Drawing.Imaging.ImageFormat.Tiff)
-                ' Image.FromFile keeps the file open for as long as the image exists.
-                PicMain.BackgroundImage = Image.FromFile(sFileName)
+                ' Read through memory, so that the copy is not held open and can be deleted at the
+                ' next open.
+                PicMain.BackgroundImage = Image.FromStream(New MemoryStream(File.ReadAllBytes(sFileName)))
 
-                VOLET.PicMain1.BackgroundImage = Image.FromFile(sFileName)
+                VOLET.PicMain1.BackgroundImage = Image.FromStream(New MemoryStream(File.ReadAllBytes(sFileName)))
 
             Else
 

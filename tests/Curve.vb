@@ -18,6 +18,30 @@ Friend Module Curve
     End Function
 
     ''' <summary>
+    ''' A Windows metafile of 200 x 100 pixels with a black rectangle from (20, 20) to (180, 80).
+    ''' </summary>
+    Public Function Metafile() As String
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "telsaza-plan.wmf")
+        ' Each record's function and parameters: anisotropic mapping, window origin and extent, a
+        ' solid black brush and its selection, the rectangle (bottom, right, top, left), the end.
+        Dim records = {New Integer() {&H103, 8}, New Integer() {&H20B, 0, 0}, New Integer() {&H20C, 100, 200}, New Integer() {&H2FC, 0, 0, 0, 0}, New Integer() {&H12D, 0}, New Integer() {&H41B, 80, 180, 20, 20}, New Integer() {0}}
+        ' Placeable header: key, bounds, 96 units an inch; then its checksum and the file header.
+        Dim placeable = {&HCDD7, &H9AC6, 0, 0, 0, 200, 100, 96, 0, 0}
+        Using w As New BinaryWriter(File.Create(path))
+            For Each v In placeable : w.Write(CUShort(v)) : Next
+            w.Write(CUShort(placeable.Aggregate(Function(a, b) a Xor b)))
+            w.Write(CUShort(1)) : w.Write(CUShort(9)) : w.Write(CUShort(&H300))
+            w.Write(CUInt(9 + records.Sum(Function(r) r.Length + 2)))
+            w.Write(CUShort(1)) : w.Write(CUInt(7)) : w.Write(CUShort(0))
+            For Each r In records
+                w.Write(CUInt(r.Length + 2))
+                For Each v In r : w.Write(CUShort(v)) : Next
+            Next
+        End Using
+        Return path
+    End Function
+
+    ''' <summary>
     ''' File > Open, with the dialog answered; Mono's clipboard then says it holds no bitmap.
     ''' </summary>
     Public Sub OpenPicture()

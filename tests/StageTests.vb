@@ -35,8 +35,16 @@ Public Class StageTests
                     Assert.Equal(Picture(), f.sFileName)
                     Assert.Equal(f.sHelp10, App.ABB.Lguid.Text)
                     Assert.Equal({"The Clipboard doesn't contain a bitmap!"}, Said)
+                    ' A metafile is read through a TIFF copy named after it in the current folder,
+                    ' which the next open replaces.
+                    FileNames.Enqueue(Metafile())
+                    command.PerformClick()
+                    Assert.Equal("telsaza-plan", f.sFileName)
+                    Assert.Equal(Color.Black.ToArgb(), CType(App.VOLET.PicMain1.BackgroundImage, Bitmap).GetPixel(100, 50).ToArgb())
+                    Assert.NotEqual(Color.Black.ToArgb(), CType(App.VOLET.PicMain1.BackgroundImage, Bitmap).GetPixel(10, 50).ToArgb())
                 Next
             End Sub)
+        File.Delete("telsaza-plan")
     End Sub
 
     <Fact>
