@@ -36,11 +36,13 @@ Partial Class frmMain9
             If iCasRect = 4 Then
                 BougeE(EventArgs.X - Xposed)
             End If
-            If PicMain.BackgroundImage Is Nothing Then
+            ' A move off the picture, as a drag past its edge, reads no pixel.
+            If PicMain.BackgroundImage Is Nothing OrElse Not New Rectangle(Point.Empty, PicMain.BackgroundImage.Size).Contains(EventArgs.Location) Then
             Else
                 Bm = New Bitmap(PicMain.BackgroundImage)
                 Bm.GetPixel(EventArgs.X, EventArgs.Y)
                 Color1 = Bm.GetPixel(EventArgs.X, EventArgs.Y)
+                Bm.Dispose()
             End If
 
             If iEtape1 = 1 Then

@@ -58,7 +58,7 @@ err_Image1B_Click:
 
         frmMain9.QuittLaLigne()
 
-        ABB.Lguid.Text = frmMain9.sHelp8
+        ABB.Lguid.Text = frmMain9.sHelp4
         frmMain9.iThisStep = frmMain9.iThisStep + 1
 
         _LB_0.Image = LActive.Image

@@ -51,9 +51,13 @@ Public Class StageTests
     Public Sub StageOneStoresTheClickedPointsInOrder()
         Run(Sub()
                 OpenPicture()
-                Click(App.VOLET.Image1B)
-                Assert.Equal(App.frmMain9.sHelp4, App.ABB.Lguid.Text)
+                For Each start In {App.VOLET.Image1B, App.VOLET._LB_0}
+                    App.ABB.Lguid.Text = ""
+                    Click(start)
+                    Assert.Equal(App.frmMain9.sHelp4, App.ABB.Lguid.Text)
+                Next
                 MarkPoints(New Point(100, 310), New Point(250, 290), New Point(400, 305))
+                MoveTo(App.frmMain9.PicMain, -5, LineY)
                 Assert.Equal(2, App.frmMain9.NumL)
                 Assert.Equal({100, 250, 400}, CType(Field("xPt"), Integer()).Take(3))
                 Assert.Equal({310, 290, 305}, CType(Field("yPt"), Integer()).Take(3))
