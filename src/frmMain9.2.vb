@@ -104,8 +104,8 @@ Partial Friend Class frmMain9
             nInterSeg = 4
         End If
 
-        ' Any error here, including one raised inside DiamColor, jumps to L0 and ends smoothing
-        ' silently, so nTpts and the iRefL arrays may be left partly filled.
+        ' Any error here jumps to L0 and ends smoothing silently, so nTpts and the iRefL arrays
+        ' may be left partly filled. DiamColor handles its own errors.
         On Error GoTo L0
         Dim do0 As Single
 
@@ -177,7 +177,7 @@ L0:
 
         ' A new copy of the background image is made on every call, once per interpolated point.
         Dim bmp1 As New System.Drawing.Bitmap(PicMain.BackgroundImage)
-
+        On Error GoTo L1
 
         Dim myColor As System.Drawing.Color
         Dim i, nMx, ic, VedeB, VedeV, VedeR As Integer
@@ -231,7 +231,7 @@ L0:
         uxx = 0
         uyy2 = 2 * hiu - 1
         ' Scans 2*hiu-1 rows below the reference row; with hiu = 3 that is rows Yd-2 to Yd+2.
-        ' There is no error handler, so a row outside the bitmap throws to the caller.
+        ' A row outside the bitmap ends the probe at L1, keeping whatever was already stored.
         For i = 1 To uyy2
             xp1 = Xd
             yp1 = Yd - hiu + i
@@ -279,7 +279,8 @@ L0:
 
             End Select
         Next i
-
+L1:
+        bmp1.Dispose()
     End Sub
     ''' <summary>
     ''' Uses the foreground image and takes the row nearest Pcolor.

@@ -87,7 +87,8 @@ Public Class StageTests
 
     ''' <summary>
     ''' Points marked two rows below the line: the interpolated ones land on it, the marked ones
-    ''' stay until the smoothing box is dragged over them.
+    ''' stay until the smoothing box is dragged over them. Points on the picture's top row are
+    ''' interpolated all the same, though their probe reaches above the picture.
     ''' </summary>
     <Fact>
     Public Sub StageThreeInterpolatesOntoTheCurveAndTheBoxSnapsPoints()
@@ -104,6 +105,13 @@ Public Class StageTests
                 MoveTo(f.PicMain, 310, 310)
                 Release(f.PicMain, 310, 310)
                 Assert.Equal({LineY + 2, LineY, LineY + 2}, {y(0), y(5), y(10)})
+            End Sub)
+        Run(Sub()
+                OpenPicture()
+                MarkPoints(New Point(100, 1), New Point(300, 1), New Point(500, 1), New Point(700, 1))
+                Click(App.VOLET.Image3B)
+                Assert.Equal(3 * (4 + 1), App.frmMain9.nTpts)
+                Assert.Equal(Enumerable.Range(0, 16).Select(Function(i) 100 + 40 * i), CType(Field("xPt1"), Integer()).Take(16))
             End Sub)
     End Sub
 
