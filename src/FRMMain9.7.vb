@@ -153,6 +153,7 @@ Partial Class frmMain9
             End If
             iUp = 0 : iRb = 0
             If iCadre = 1 Then
+                Addr = sender
                 Xdeb = Addr.Left
                 Xfin = Xdeb + Addr.Width
                 Ydeb = Addr.Top
@@ -242,7 +243,7 @@ L0:
         ' xPt and yPt must hold indices 0 to 10. CreateGraphics draws on the control surface, so
         ' the next repaint erases these marks.
         For i = 0 To 10
-            Gr3.DrawRectangle(Pens.Blue, xPt(i) - RecWT, yPt(i) - RecHT, xPt(i) + RecWT, yPt(i) + RecHT)
+            Gr3.DrawRectangle(Pens.Blue, xPt(i) - RecWT, yPt(i) - RecHT, 2 * RecWT, 2 * RecHT)
             Gr3.DrawLine(Pens.Violet, xPt(i) - RecWT, yPt(i), xPt(i) + RecWT, yPt(i))
             Gr3.DrawLine(Pens.Violet, xPt(i), yPt(i) - RecHT, xPt(i), yPt(i) + RecHT)
             If i > 0 Then Gr3.DrawLine(Pens.Violet, xPt(i), yPt(i), xPt(i - 1), yPt(i - 1))

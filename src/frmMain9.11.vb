@@ -147,9 +147,9 @@ myErr:
 
         DefSin = (y1EchY2 - y1EchY1) / NORME
         Dim AR As Double
-        ' DefCos*AR equals |dx|/dy of the Y-axis segment. For Y points (130,0) and (100,400),
-        ' dx=-30 and dy=400, so the ratio is 30/400 = 0.075. A point 200 px from the pivot row
-        ' then moves 15 px sideways.
+        ' T*AR equals dx/dy of the Y-axis segment, with its sign. For Y points (130,0) and
+        ' (100,400), dx=-30 and dy=400, so the ratio is -30/400 = -0.075. A point 200 px above the
+        ' pivot row then moves 15 px left.
         AR = 1 / DefSin
 
         DEN = 1 - (DefSin * DefSin)
@@ -159,7 +159,7 @@ myErr:
         T = (x1EchY2 - x1EchY1) / NORME
 
         For i = 0 To nTpts
-            xPt2A(i) = xPt2(i) - DefCos * AR * (yPt2(i) - y1EchX1)
+            xPt2A(i) = xPt2(i) - T * AR * (yPt2(i) - y1EchX1)
             ' This reduces to y1EchX1 + (y - y1EchX1)*DefSin. In the example above, DefSin is
             ' about 0.9972, so a 200 px distance shrinks by about 0.56 px.
             yPt2A(i) = yPt2(i) - ((yPt2(i) - y1EchX1) * DefSin) * (AR - 1)
@@ -167,8 +167,8 @@ myErr:
 
         ' The Y-axis reference points get the same shift as the curve points, so they stay on the
         ' corrected axis.
-        x1AEchY1 = x1EchY1 - DefCos * AR * (y1EchY1 - y1EchX1)
-        x1AEchY2 = x1EchY2 - DefCos * AR * (y1EchY2 - y1EchX1)
+        x1AEchY1 = x1EchY1 - T * AR * (y1EchY1 - y1EchX1)
+        x1AEchY2 = x1EchY2 - T * AR * (y1EchY2 - y1EchX1)
         ' The X-axis reference points are left as they are, because their row is the pivot of the
         ' correction.
         x1AEchX1 = x1EchX1

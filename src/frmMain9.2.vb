@@ -323,18 +323,20 @@ L1:
 
         uxx = 0
         uyy2 = 2 * hiu - 1
-        For i = 1 To uyy2
+        ' Each pass tests the row read before it, so the last pass tests row Yd + hiu - 1 and
+        ' only reads the row below, which is not taken.
+        For i = 1 To uyy2 + 1
             ' All three channel distances must drop together; a row closer in two channels but not
             ' in the third is not taken.
             If (NmB < uyy5 And NmV < uyy6 And NmR < uxx2) Then
                 uyy5 = NmB
                 uyy6 = NmV
                 uxx2 = NmR
-                iRpt(iD) = myColor.B
+                iRpt(iD) = myColor.R
                 iGpt(iD) = myColor.G
-                iBpt(iD) = myColor.R
+                iBpt(iD) = myColor.B
                 Yswap1 = Yswap
-                Yswap = Yd - hiu + i
+                Yswap = Yd - hiu + i - 1
             End If
             xp1 = Xd
             yp1 = Yd - hiu + i

@@ -33,27 +33,28 @@ Partial Class frmMain9
         minmin = pColorBmin + pColorGmin + pColorRmin
         Mmin = pColorB + pColorG + pColorR
         iMin = 0
-        ' For jh = 3 this is 5 passes, reading rows Yd - 3 through Yd + 2.
+        ' Each pass tests the row read before it: for jh = 3 this is 6 passes, testing rows Yd - 3
+        ' through Yd + 2.
         TMP1 = 2 * jh - 1
-        For iBc = 1 To TMP1
+        For iBc = 1 To TMP1 + 1
             Select Case iTpClr - 1
                 Case 0
                     If pColorB < pColorBmin And pColorG < pColorGmin Then
                         minmin = Mmin : pColorBmin = pColorB : pColorGmin = pColorG : pColorRmin = pColorR
                         iRpt(iD) = pColore1.R : iGpt(iD) = pColore1.G : iBpt(iD) = pColore1.B
-                        Yswap1 = Yswap : Yswap = Yd - (jh) + iBc
+                        Yswap1 = Yswap : Yswap = Yd - (jh) + iBc - 1
                     End If
                 Case 1
                     If pColorB < pColorBmin And pColorR < pColorRmin Then
                         minmin = Mmin : pColorBmin = pColorB : pColorGmin = pColorG : pColorRmin = pColorR
                         iRpt(iD) = pColore1.R : iGpt(iD) = pColore1.G : iBpt(iD) = pColore1.B
-                        Yswap1 = Yswap : Yswap = Yd - (jh) + iBc
+                        Yswap1 = Yswap : Yswap = Yd - (jh) + iBc - 1
                     End If
                 Case 2
                     If pColorG < pColorGmin And pColorR < pColorRmin Then
                         minmin = Mmin : pColorBmin = pColorB : pColorGmin = pColorG : pColorRmin = pColorR
                         iRpt(iD) = pColore1.R : iGpt(iD) = pColore1.G : iBpt(iD) = pColore1.B
-                        Yswap1 = Yswap : Yswap = Yd - (jh) + iBc
+                        Yswap1 = Yswap : Yswap = Yd - (jh) + iBc - 1
                     End If
             End Select
             Xdp = Xd : Ydp = Yd - (jh) + iBc
@@ -93,12 +94,12 @@ Partial Class frmMain9
         Mmin = pColorB + pColorG + pColorR
         iMin = 0
         TMP1 = 2 * jh - 1
-        For iBc = 1 To TMP1
+        For iBc = 1 To TMP1 + 1
             ' Strict comparison, so on a tie the row found first (higher up) is kept.
             If Mmin < minmin Then
                 minmin = Mmin : pColorBmin = pColorB : pColorGmin = pColorG : pColorRmin = pColorR
                 iRpt(iD) = pColore1.R : iGpt(iD) = pColore1.G : iBpt(iD) = pColore1.B
-                Yswap1 = Yswap : Yswap = Yd - (jh) + iBc
+                Yswap1 = Yswap : Yswap = Yd - (jh) + iBc - 1
             End If
             Xdp = Xd : Ydp = Yd - (jh) + iBc
             Xdp = Xdp * ScaleW : Ydp = Ydp * ScaleH

@@ -393,6 +393,7 @@ Partial Friend Class frmMain9
             iRb = 0
 
             If iCadre = 1 Then
+                l = eventSender
                 Xdeb = l.Left
                 Xfin = Xdeb + l.Width
                 Ydeb = l.Top

@@ -51,8 +51,6 @@ Partial Friend Class frmMain9
         RCT(4).Left = RCT(4).Left + xMv
         RCT(5).Left = RCT(5).Left + xMv
         RCT(13).Left = RCT(13).Left + xMv
-
-        WidthRect = WidthRect + xMv
     End Sub
 
     Private Sub RE_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RE.Click
