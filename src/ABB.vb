@@ -135,6 +135,7 @@ Public Class ABB
         ' ratio is not kept, and PicMain then shows Bm2 rather than the loaded image.
         grRef = Graphics.FromImage(frmMain9.Bm2)
         grRef.DrawImage(frmMain9.PicMain.BackgroundImage, r)
+        grRef.Dispose()
         frmMain9.PicMain.BackgroundImage = frmMain9.Bm2
         ' With layout None the side panel's copy is drawn unscaled from its top-left corner, in a
         ' box given PicMain's bounds.
@@ -369,6 +370,7 @@ Public Class ABB
 
         grRef = Graphics.FromImage(frmMain9.Bm2)
         grRef.DrawImage(frmMain9.PicMain.BackgroundImage, r)
+        grRef.Dispose()
         frmMain9.PicMain.BackgroundImage = frmMain9.Bm2
         VOLET.PicMain1.BackgroundImageLayout = ImageLayout.None
         VOLET.PicMain1.Width = frmMain9.PicMain.Width

@@ -189,6 +189,7 @@ Partial Class frmMain9
         iPx = xPic : iPy = yPic
         aBitMap.GetPixel(iPx, iPy)
         SelColor = aBitMap.GetPixel(iPx, iPy)
+        aBitMap.Dispose()
 
     End Sub
 
@@ -223,10 +224,12 @@ Partial Class frmMain9
         ' Bm2 must already exist. The pasted image is stretched to the current size of PicMain.
         MyGraphic = Graphics.FromImage(Bm2)
         MyGraphic.DrawImage(PicMain.BackgroundImage, r0)
+        MyGraphic.Dispose()
         PicMain.BackgroundImage = Bm2
 Exit_cmd:
         Exit Sub
 L0:
+        If MyGraphic IsNot Nothing Then MyGraphic.Dispose()
     End Sub
 
     Sub RplcImage()
@@ -248,6 +251,7 @@ L0:
             Gr3.DrawLine(Pens.Violet, xPt(i), yPt(i) - RecHT, xPt(i), yPt(i) + RecHT)
             If i > 0 Then Gr3.DrawLine(Pens.Violet, xPt(i), yPt(i), xPt(i - 1), yPt(i - 1))
         Next i
+        Gr3.Dispose() : Pen1.Dispose() : CourS0.Dispose() : CourS1.Dispose()
     End Sub
 
     Sub Lissage()

@@ -116,7 +116,7 @@ Partial Friend Class frmMain9
     End Sub
     Private Sub Label6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' The step never drops below 1.
-        If iPasDeplacement < 100 And iPasDeplacement > 1 Then iPasDeplacement -= 1
+        If iPasDeplacement > 1 Then iPasDeplacement -= 1
     End Sub
 
     Private Sub Label6_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -263,6 +263,7 @@ Partial Friend Class frmMain9
         ' This is a 10 x 10 square centred on the middle point.
         Im22.DrawRectangle(LPN, XD2 - 5, YD2 - 5, 10, 10)
         Im22.DrawLine(LPN, XD2, YD2, XF, YF)
+        Im22.Dispose()
 
 
         PicMain.Image = Img2
@@ -275,6 +276,7 @@ Partial Friend Class frmMain9
         Dim Im22 As Graphics = Graphics.FromImage(Img2)
 
         Im22.DrawLine(LPN, XD, YD, XF, YF)
+        Im22.Dispose()
 
         PicMain.Image = Img2
 
@@ -287,6 +289,7 @@ Partial Friend Class frmMain9
         Dim Img1 As Graphics = Graphics.FromImage(Bm2)
 
         Img1.DrawLine(LPN, XD, YD, XF, YF)
+        Img1.Dispose()
 
         PicMain.BackgroundImage = Bm2
         Me.Refresh()
@@ -298,6 +301,7 @@ Partial Friend Class frmMain9
         Dim Img1 As Graphics = Graphics.FromImage(Img2)
 
         Img1.DrawLine(LPN, XD, YD, XF, YF)
+        Img1.Dispose()
 
         PicMain.Image = Img2
 
@@ -310,6 +314,7 @@ Partial Friend Class frmMain9
 
 
         Img1.DrawEllipse(LPN, XD, YD, LpX, HgX)
+        Img1.Dispose()
 
         PicMain.BackgroundImage = Bm2
     End Sub
@@ -320,6 +325,7 @@ Partial Friend Class frmMain9
 
 
         Img1.DrawRectangle(LPN, XD, YD, Lr, Hr)
+        Img1.Dispose()
 
         PicMain.BackgroundImage = Bm2
     End Sub
@@ -342,6 +348,7 @@ Partial Friend Class frmMain9
         Dim rcDst As Rectangle = New Rectangle(0, 0, PicMain.Width, PicMain.Height)
 
         Img22.DrawImage(VOLET.PicMain1.BackgroundImage, rcDst)
+        Img22.Dispose()
 
         iFoisRetrace += 1
         Bm2 = Img2
@@ -357,6 +364,7 @@ Partial Friend Class frmMain9
         Dim Img1 As Graphics = Graphics.FromImage(Bm2)
 
         Img1.DrawLine(LPN, XD, YD, XF, YF)
+        Img1.Dispose()
         Me.Refresh()
     End Sub
 
@@ -367,6 +375,7 @@ Partial Friend Class frmMain9
 
 
         Img1.DrawEllipse(LPN, XD, YD, LpX, HgX)
+        Img1.Dispose()
     End Sub
     Public Sub EchellesXY(ByRef xE0 As Short, ByRef yE0 As Short, ByRef mgL As Short, ByRef mgT As Short, ByRef iClr1 As Short, ByRef iClr2 As Short, ByRef iClr3 As Short, ByRef eSpg As Short, ByRef eSpp As Short, ByRef mgH As Short, ByRef mgW As Short, ByRef Xmin As Single, ByRef Xmax As Single, ByRef Ymin As Single, ByRef Ymax As Single, ByVal VarX As String, ByVal VarY As String)
 
@@ -563,6 +572,7 @@ Partial Friend Class frmMain9
         End If
         Exit Sub
 Z:
+        gD.Dispose() : GP.Dispose() : graphPath.Dispose() : graphPath2.Dispose()
     End Sub
 
 End Class

@@ -8,6 +8,7 @@ Partial Friend Class frmMain9
 		' Bm2 must be set before this is called.
 		G = Graphics.FromImage(Bm2)
 		G.DrawString(sStrng, Me.Font, Brushes.Blue, XD, YD)
+		G.Dispose()
 	End Sub
 	
     Public Sub TraceCourb2DPicX(ByRef xE0 As Short, ByRef yE0 As Short, ByRef imgL As Short, ByRef imgW As Short, ByRef imgT As Short, ByRef imgH As Short, ByRef iCouleur As Short, ByRef Ipnts As Short, ByRef iCpnts As Short, ByRef rCircle As Short)
@@ -46,6 +47,7 @@ Partial Friend Class frmMain9
             Next i
         End If
 myErr:
+        myGraphics.Dispose() : myPen.Dispose() : Pth1.Dispose() : Pth2.Dispose()
     End Sub
 	
     Public Sub DrawiT1()
@@ -73,6 +75,7 @@ myErr:
         ' The left, top, width and height passed here are the margins computed above, in the same
         ' order TraceCourb2DPicX expects.
         TraceCourb2DPicX(xE0C, yE0C, sNetth, l1, nath, a2, 7, Ipoints, iCpntsC, 10)
+        myGraphics.Dispose() : myPen.Dispose() : Pth1.Dispose() : Pth2.Dispose()
     End Sub
 
 	
@@ -86,6 +89,7 @@ myErr:
         Dim b As New Bitmap(10, 10)
         Dim g As Graphics = Graphics.FromImage(b)
         g.DrawLine(Pens.Bisque, 0, 0, 0, 0)
+        g.Dispose()
         PicMain.Image = b
         Me.Refresh()
     End Sub

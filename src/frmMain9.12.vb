@@ -278,6 +278,7 @@ Partial Friend Class frmMain9
             Gr = Graphics.FromImage(Bm2)
 
             Gr.DrawImage(PicMain.BackgroundImage, rect1)
+            Gr.Dispose()
             PicMain.BackgroundImage = Bm2
 
             ' PicMain1 takes PicMain's exact bounds and an unscaled background before CalculScales
@@ -292,6 +293,7 @@ Partial Friend Class frmMain9
             ABB.Lguid.Text = sHelp10
 
         End If
+        OpenFileDialog.Dispose() : SaveFileDialog.Dispose()
     End Sub
 
     Private Sub StepIToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)

@@ -351,6 +351,7 @@ L1:
 
         Next i
 L0:
+        bmp1.Dispose()
     End Sub
 
     ''' <summary>
@@ -458,6 +459,7 @@ L0:
             End Select
         Next i
 L2:
+        bmp1.Dispose()
 
     End Sub
     ''' <summary>
@@ -570,6 +572,7 @@ L2:
             End Select
         Next i
 L2:
+        bmp1.Dispose()
 
     End Sub
 

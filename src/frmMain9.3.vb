@@ -65,7 +65,7 @@ Partial Class frmMain9
         Next
     ' Any error, such as GetPixel outside the bitmap, ends the scan and keeps the match recorded
     ' so far.
-    ErrorHandl: Exit Sub
+    ErrorHandl: bmp1.Dispose() : Exit Sub
     End Sub
     ''' <summary>
     ''' Same strip scan, but it minimises the summed difference over all three channels.
@@ -107,7 +107,7 @@ Partial Class frmMain9
             pColorB = Math.Abs(CInt(pColore1.B) - pColor.B) : pColorG = Math.Abs(CInt(pColore1.G) - pColor.G) : pColorR = Math.Abs(CInt(pColore1.R) - pColor.R)
             Mmin = pColorB + pColorG + pColorR
         Next
-    ErrorHandl: Exit Sub
+    ErrorHandl: bmp1.Dispose() : Exit Sub
     End Sub
 
     Sub TestXY1()
@@ -123,7 +123,7 @@ Partial Class frmMain9
             DrawEllips(Pens.DarkCyan, xPt1(i) - 3, yPt1(i) - 3, 6, 6)
         Next i
         iPCorr = 9 : iCpoint2 = 1 : iLigne = 0 : iLigne1 = 0 : iLigne2 = 0
-ErrorHandl: Exit Sub
+ErrorHandl: Point1.Dispose() : Point2.Dispose() : pBlue.Dispose() : Exit Sub
     End Sub
 
     ''' <summary>

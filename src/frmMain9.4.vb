@@ -261,7 +261,7 @@ Partial Friend Class frmMain9
 
         End If
 
-
+        grPic.Dispose() : GPath.Dispose() : GPath1.Dispose() : ubPen2.Dispose()
     End Sub
     Sub TrouvePoint(ByRef xpN As Single, ByRef ypN As Single)
         ' Any error leaves the loop and ends the search with nothing grabbed.

@@ -258,6 +258,7 @@ Labsor:
 		rctImage = New System.Drawing.Rectangle(0, 0, PicMain.Width, PicMain.Height)
 		' dessine notre image dans le bitmap
 		grfx.DrawImage(VOLET.PicMain1.BackgroundImage, rctImage)
+		grfx.Dispose()
 		iFoisRetrace = iFoisRetrace + 1
 		Bm2 = BwB
 		PicMain.BackgroundImage = Bm2

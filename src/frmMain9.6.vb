@@ -20,6 +20,7 @@ Partial Friend Class frmMain9
             If i > 0 Then g.DrawLine(Pens.Blue, xPt(i), yPt(i), xPt(i - 1), yPt(i - 1))
         Next
 a:
+        g.Dispose() : gp.Dispose() : GpB.Dispose() : lineBv.Dispose()
     End Sub
     Sub ReTrace1s()
         Dim g As Graphics = PicMain.CreateGraphics
@@ -36,6 +37,7 @@ a:
             If i > 0 Then g.DrawLine(Pens.Blue, xPt(i), yPt(i), xPt(i - 1), yPt(i - 1))
         Next
 a:
+        g.Dispose() : gp.Dispose() : GpB.Dispose() : lineBv.Dispose()
     End Sub
     Sub ReTracePART3()
         Dim gp As New Drawing2D.GraphicsPath
@@ -77,6 +79,7 @@ a:
         ' Redrawing from the image in VOLET.PicMain1 drops earlier overlays before every point is
         ' drawn again.
         gc1.DrawImage(VOLET.PicMain1.BackgroundImage, f1)
+        gc1.Dispose()
         ' This counts full redraws since the last double-click reset it.
         iFoisRetrace += 1
         Bm2 = Bm1
@@ -108,6 +111,7 @@ a:
 
         Next
 a:
+        g.Dispose() : gp.Dispose() : GpB.Dispose() : lineBv.Dispose()
     End Sub
     Private Sub PicMain_Click(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub
@@ -209,6 +213,7 @@ a:
             ' Click coordinates are in control pixels and are scaled to image pixels, e.g. ScaleW
             ' = 2 turns x = 100 into pixel 200.
             crbColor = TblI.GetPixel(EventArgs.X * ScaleW, EventArgs.Y * ScaleH)
+            TblI.Dispose()
             ' Colour picking is one-shot, so a new button press is needed for each pick.
             IpriseColor = 0
             ' The dominant channel wins and ties fall to the later test, e.g. (200, 200, 50) gives
