@@ -570,6 +570,7 @@ Partial Friend Class frmMain9
             Next
 
         End If
+        gD.Dispose() : GP.Dispose() : graphPath.Dispose() : graphPath2.Dispose()
         Exit Sub
 Z:
         gD.Dispose() : GP.Dispose() : graphPath.Dispose() : graphPath2.Dispose()
