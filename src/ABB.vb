@@ -81,14 +81,7 @@ Public Class ABB
 
         objImage_stream = New System.IO.FileStream(frmMain9.sFileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
 
-        ' The picture is copied out of the stream, which can then be closed, even when reading fails.
-        Try
-            Using img As Image = Image.FromStream(objImage_stream)
-                VOLET.PicMain1.Image = New Bitmap(img)
-            End Using
-        Finally
-            objImage_stream.Close()
-        End Try
+        VOLET.PicMain1.Image = frmMain9.CopyOut(objImage_stream)
         ' Only the file name without folder or extension is kept, so "C:\pics\plan.wmf" becomes
         ' "plan", a path relative to the current directory. SaveFileDialog1 is never shown; it
         ' only holds this name.
@@ -330,13 +323,7 @@ Public Class ABB
 
         objImage_stream = New System.IO.FileStream(frmMain9.sFileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
 
-        Try
-            Using img As Image = Image.FromStream(objImage_stream)
-                VOLET.PicMain1.Image = New Bitmap(img)
-            End Using
-        Finally
-            objImage_stream.Close()
-        End Try
+        VOLET.PicMain1.Image = frmMain9.CopyOut(objImage_stream)
         SaveFileDialog1.FileName = System.IO.Path.GetFileNameWithoutExtension(frmMain9.sFileName)
 
         If OpenFileDialog1.FileName.EndsWith(".wmf") Then

@@ -224,13 +224,7 @@ Partial Friend Class frmMain9
             Me.Refresh()
             sFileName = OpenFileDialog.FileName
             f = New System.IO.FileStream(sFileName, FileMode.Open, FileAccess.Read)
-            Try
-                Using img As Image = System.Drawing.Image.FromStream(f)
-                    VOLET.PicMain1.Image = New Bitmap(img)
-                End Using
-            Finally
-                f.Close()
-            End Try
+            VOLET.PicMain1.Image = CopyOut(f)
             SaveFileDialog.FileName = Path.GetFileNameWithoutExtension(sFileName)
             ' EndsWith here is case-sensitive, so a name ending in .WMF takes the other branch.
             If OpenFileDialog.FileName.EndsWith(".wmf") Then
@@ -295,6 +289,19 @@ Partial Friend Class frmMain9
         End If
         OpenFileDialog.Dispose() : SaveFileDialog.Dispose()
     End Sub
+
+    ''' <summary>
+    ''' The picture in the stream, copied out of it; the stream is closed, even when reading fails.
+    ''' </summary>
+    Public Function CopyOut(ByVal s As Stream) As Image
+        Try
+            Using img As Image = Image.FromStream(s)
+                Return New Bitmap(img)
+            End Using
+        Finally
+            s.Close()
+        End Try
+    End Function
 
     Private Sub StepIToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 
