@@ -198,8 +198,6 @@ a:
 
     Private Sub PicMain_MouseDown1(ByVal sender As Object, ByVal EventArgs As System.Windows.Forms.MouseEventArgs) Handles PicMain.MouseDown
 
-        Dim whichButton As Short = EventArgs.Button \ 1048576
-        Dim shift As Short = Control.ModifierKeys \ 65536
         ' Physical-coordinate mode takes priority and returns before the iEtape1 check.
         If iCoordPhys = 1 Then ToPhysA(EventArgs.X, EventArgs.Y) : Exit Sub
         If iEtape1 <> 1 Then Exit Sub

@@ -137,10 +137,6 @@ Partial Friend Class frmMain9
     End Sub
 
     Private Sub PicMain_MouseDown(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
-        ' MouseButtons.Left is &H100000, so Left gives 1, Right 2 and Middle 4.
-        Dim Button As Short = eventArgs.Button \ &H100000
-        ' Keys.Shift is &H10000, so Shift gives 1, Control 2 and Alt 4, summed when held together.
-        Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
         Dim grPic As System.Drawing.Graphics = PicMain.CreateGraphics
         'activation du point d'enntrer faire i + 1
         Dim GPath As New Drawing2D.GraphicsPath
@@ -329,9 +325,6 @@ Partial Friend Class frmMain9
     End Sub
 
     Private Sub PicMain_MouseMove(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
-        Dim Button As Short = eventArgs.Button \ &H100000
-        Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
-
 
         'deplacement des points
         If iEtape1 = 1 Then 'ettape
@@ -381,10 +374,6 @@ Partial Friend Class frmMain9
     End Sub
 
     Private Sub PicMain_MouseUp(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
-        Dim Button As Short = eventArgs.Button \ &H100000
-        Dim l As Object
-        Dim Shift As Short = System.Windows.Forms.Control.ModifierKeys \ &H10000
-
         If iEtape1 = 1 Then
             iDplc1 = 0
             If Cursor Is System.Windows.Forms.Cursors.SizeAll Then
@@ -393,11 +382,10 @@ Partial Friend Class frmMain9
             iRb = 0
 
             If iCadre = 1 Then
-                l = eventSender
-                Xdeb = l.Left
-                Xfin = Xdeb + l.Width
-                Ydeb = l.Top
-                Yfin = Ydeb + l.Height
+                Xdeb = eventSender.Left
+                Xfin = Xdeb + eventSender.Width
+                Ydeb = eventSender.Top
+                Yfin = Ydeb + eventSender.Height
 
 
                 MsgBox("                                                                                  Fin de l'ettape (1)                                                                                                SI VOUS N'تTE PAS SATISFEZ VOUS POUVEZ REFAIRE CETTE DEMARCHE AVANT ALLER AUX ETTAPES SUIVANTES")

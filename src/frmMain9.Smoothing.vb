@@ -16,16 +16,7 @@ Partial Class frmMain9
     Private Sub PicMain_MouseMove1(ByVal sender As Object, ByVal EventArgs As System.Windows.Forms.MouseEventArgs) Handles PicMain.MouseMove
         Dim Color1 As Color
         Dim Bm As Bitmap
-        Dim Gr2 As Graphics
-        Dim IButton As Short
-        Dim IShift As Short
-        ' MouseButtons holds Left as &H100000, Right as &H200000 and Middle as &H400000, so
-        ' integer division gives 1, 2 or 4. For example, a right-button move gives 2097152 \
-        ' 1048576 = 2.
-        IButton = EventArgs.Button \ 1048576 '1048576 = &H100000
-        ' Shift, Control and Alt are &H10000, &H20000 and &H40000 in Keys, so this gives 1, 2 or
-        ' 4, and their sum when keys are combined. Ctrl+Shift gives 196608 \ 65536 = 3.
-        IShift = (Control.ModifierKeys) \ 65536
+
         If iCoordPhys = 1 Then
             ToPhys(EventArgs.X, EventArgs.Y)
         Else
@@ -137,11 +128,7 @@ Partial Class frmMain9
     End Sub
 
     Private Sub PicMain_MouseUp1(ByVal sender As Object, ByVal EventArgs As System.Windows.Forms.MouseEventArgs) Handles PicMain.MouseUp
-        Dim IButton As Short
-        Dim Addr As Object 'PictureBox
-        Dim IShift As Short
-        IButton = EventArgs.Button \ 1048576 ' &H100000
-        IShift = Control.ModifierKeys \ 65536 '&H10000
+
         If iEtape1 <> 1 Then Exit Sub
         ' Every release in step 1 clears the step flags and the double-click flag.
         iEtape1A = 0 : iEtape2A = 0 : iEtape3A = 0
@@ -153,11 +140,10 @@ Partial Class frmMain9
             End If
             iUp = 0 : iRb = 0
             If iCadre = 1 Then
-                Addr = sender
-                Xdeb = Addr.Left
-                Xfin = Xdeb + Addr.Width
-                Ydeb = Addr.Top
-                Yfin = Ydeb + Addr.Height
+                Xdeb = sender.Left
+                Xfin = Xdeb + sender.Width
+                Ydeb = sender.Top
+                Yfin = Ydeb + sender.Height
                 MsgBox("                                                                                  Fin de l'ettape (1)                                                                                                " _
               & "SI VOUS N'تTE PAS SATISFEZ VOUS POUVEZ REFAIRE CETTE DEMARCHE AVANT ALLER AUX ETTAPES SUIVANTES")
             End If
