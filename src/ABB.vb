@@ -30,8 +30,6 @@ Public Class ABB
         Dim OpenFileDialog1 As New OpenFileDialog
         Dim objImage_stream As System.IO.FileStream
         Dim grRef As Graphics
-        Dim sCareful$
-        Dim iIndex As Integer
         Dim r As Rectangle
         Dim SaveFileDialog1 As New SaveFileDialog
 
@@ -279,8 +277,6 @@ Public Class ABB
         Dim OpenFileDialog1 As New OpenFileDialog
         Dim objImage_stream As System.IO.FileStream
         Dim grRef As Graphics
-        Dim sCareful$
-        Dim iIndex As Integer
         Dim r As Rectangle
         Dim SaveFileDialog1 As New SaveFileDialog
 

@@ -295,7 +295,7 @@ Partial Friend Class frmMain9
         Me.Refresh()
     End Sub
     Public Sub DrawLine2(ByVal LPN As Pen, ByVal XD As Integer, ByVal YD As Integer, ByVal XF As Integer, ByVal YF As Integer)
-        Dim liPen As System.Drawing.Pen = System.Drawing.Pens.Black
+
         Dim Img2 As New Bitmap(830, 613)
 
         Dim Img1 As Graphics = Graphics.FromImage(Img2)
@@ -380,12 +380,9 @@ Partial Friend Class frmMain9
     Public Sub EchellesXY(ByRef xE0 As Short, ByRef yE0 As Short, ByRef mgL As Short, ByRef mgT As Short, ByRef iClr1 As Short, ByRef iClr2 As Short, ByRef iClr3 As Short, ByRef eSpg As Short, ByRef eSpp As Short, ByRef mgH As Short, ByRef mgW As Short, ByRef Xmin As Single, ByRef Xmax As Single, ByRef Ymin As Single, ByRef Ymax As Single, ByVal VarX As String, ByVal VarY As String)
 
         Dim gD As System.Drawing.Graphics
-        Dim graphPath As System.Drawing.Drawing2D.GraphicsPath
-        Dim graphPath2 As System.Drawing.Drawing2D.GraphicsPath
-        Dim GP As Drawing.Pen
         Dim Valint As String
-        Dim F70X, rSt, mgL0, rx0, ry0, dRx, dRY As Single
-        Dim mgT0, gs6, gs7, gs8, gs9, gs3 As Single
+        Dim F70X, mgL0, rx0, ry0, dRx, dRY As Single
+        Dim mgT0, gs6, gs7, gs8, gs9 As Single
         Dim sW, sH As Single
 
         ' CreateGraphics draws straight on the screen, so the scales disappear at the next repaint
@@ -394,9 +391,7 @@ Partial Friend Class frmMain9
 
         ' Any error ends the drawing silently, leaving whatever was already drawn.
         On Error GoTo Z
-        graphPath = New System.Drawing.Drawing2D.GraphicsPath()
-        graphPath2 = New System.Drawing.Drawing2D.GraphicsPath()
-        GP = New Drawing.Pen(Drawing.Color.BlueViolet, 1)
+
 
         mgL0 = mgL
         mgT0 = mgT
@@ -570,10 +565,10 @@ Partial Friend Class frmMain9
             Next
 
         End If
-        gD.Dispose() : GP.Dispose() : graphPath.Dispose() : graphPath2.Dispose()
+        gD.Dispose()
         Exit Sub
 Z:
-        gD.Dispose() : GP.Dispose() : graphPath.Dispose() : graphPath2.Dispose()
+        gD.Dispose()
     End Sub
 
 End Class

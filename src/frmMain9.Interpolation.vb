@@ -69,7 +69,6 @@ Partial Friend Class frmMain9
     End Sub
 
     Public Sub IDot()
-        Dim i As Object = 0
 
     End Sub
 
@@ -181,11 +180,8 @@ L0:
 
         Dim myColor As System.Drawing.Color
         Dim i, nMx, ic, VedeB, VedeV, VedeR As Integer
-        Dim Xp As Integer
-        Dim uxx, uxx1, nMn As Integer
-        Dim uyy, uyy2 As Integer
-        Dim r As Integer
-        Dim uu, uu1 As Integer
+        Dim uxx, nMn As Integer
+        Dim uyy2 As Integer
 
         Dim hiu As Short
 
@@ -203,7 +199,6 @@ L0:
         xp1 = xp1 * ScaleW
         yp1 = yp1 * ScaleH
         Bm2.GetPixel(xp1, yp1)
-        bmp1.GetPixel(xp1, yp1)
         myColor = bmp1.GetPixel(xp1, yp1)
         VedeB = myColor.B
         VedeV = myColor.G
@@ -290,14 +285,10 @@ L1:
         Dim bmp1 As New System.Drawing.Bitmap(PicMain.Image)
         On Error GoTo L0
         Dim myColor As System.Drawing.Color
-        Dim i, ic As Integer
+        Dim i As Integer
         Dim uxx2, uyy5, uyy6 As Integer
-        Dim nMx, VedeB, VedeV, VedeR As Integer
         Dim NmB, NmV, NmR As Integer
-        Dim uxx, uxx1, nMn As Integer
-        Dim uyy, uyy2 As Integer
-        Dim r As Integer
-        Dim uu, uu1 As Integer
+        Dim uyy2 As Integer
 
         Dim hiu As Short
         Dim xp1, yp1 As Integer
@@ -308,7 +299,6 @@ L1:
         yp1 = Yd - hiu
         xp1 = xp1 * ScaleW
         yp1 = yp1 * ScaleH
-        bmp1.GetPixel(xp1, yp1)
         myColor = bmp1.GetPixel(xp1, yp1)
 
         ' 256 is above any channel difference (at most 255), so the first tested pixel always
@@ -321,7 +311,6 @@ L1:
         NmV = System.Math.Abs(CInt(myColor.G) - CInt(Pcolor.G))
         NmR = System.Math.Abs(CInt(myColor.R) - CInt(Pcolor.R))
 
-        uxx = 0
         uyy2 = 2 * hiu - 1
         ' Each pass tests the row read before it, so the last pass tests row Yd + hiu - 1 and
         ' only reads the row below, which is not taken.
@@ -364,11 +353,8 @@ L0:
         On Error GoTo L2
         Dim myColor As System.Drawing.Color
         Dim i, nMx, ic, VedeB, VedeV, VedeR As Integer
-        Dim Xp As Integer
-        Dim uxx, uxx1, nMn As Integer
-        Dim uyy, uyy2 As Integer
-        Dim r As Integer
-        Dim uu, uu1 As Integer
+        Dim uxx, nMn As Integer
+        Dim uyy2 As Integer
 
         Dim hiu As Integer
         Dim xp1, yp1 As Integer
@@ -386,7 +372,6 @@ L0:
         ' ends the scan at L2, keeping whatever was already stored.
         If yp1 < 0 Then yp1 = 0
         If xp1 < 0 Then xp1 = 0
-        bmp1.GetPixel(xp1, yp1)
         myColor = bmp1.GetPixel(xp1, yp1)
         VedeB = myColor.B
         VedeV = myColor.G
@@ -472,11 +457,8 @@ L2:
         On Error GoTo L2
         Dim myColor As System.Drawing.Color
         Dim i, nMx, ic, VedeB, VedeV, VedeR As Integer
-        Dim Xp As Integer
-        Dim uxx, uxx1, nMn As Integer
-        Dim uyy, uyy2 As Integer
-        Dim r As Integer
-        Dim uu, uu1 As Integer
+        Dim uxx, nMn As Integer
+        Dim uyy2 As Integer
 
         Dim hiu As Integer
         Dim xp1, yp1 As Integer
@@ -492,7 +474,6 @@ L2:
         yp1 = yp1 * ScaleH
         If yp1 < 0 Then yp1 = 0
         If xp1 < 0 Then xp1 = 0
-        bmp1.GetPixel(xp1, yp1)
         myColor = bmp1.GetPixel(xp1, yp1)
         VedeB = myColor.B
         VedeV = myColor.G

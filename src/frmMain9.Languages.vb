@@ -13,9 +13,6 @@ Partial Friend Class frmMain9
 	
     Public Sub TraceCourb2DPicX(ByRef xE0 As Short, ByRef yE0 As Short, ByRef imgL As Short, ByRef imgW As Short, ByRef imgT As Short, ByRef imgH As Short, ByRef iCouleur As Short, ByRef Ipnts As Short, ByRef iCpnts As Short, ByRef rCircle As Short)
         Dim myGraphics As System.Drawing.Graphics = PicMain.CreateGraphics()
-        Dim Pth1 As System.Drawing.Drawing2D.GraphicsPath = New System.Drawing.Drawing2D.GraphicsPath()
-        Dim Pth2 As System.Drawing.Drawing2D.GraphicsPath = New System.Drawing.Drawing2D.GraphicsPath()
-        Dim myPen As New System.Drawing.Pen(System.Drawing.Color.BlueViolet, 1.0F)
 
         ' Any runtime error, such as an empty range where xMaxim equals xMinim, jumps to myErr and
         ' silently ends the drawing.
@@ -47,7 +44,7 @@ Partial Friend Class frmMain9
             Next i
         End If
 myErr:
-        myGraphics.Dispose() : myPen.Dispose() : Pth1.Dispose() : Pth2.Dispose()
+        myGraphics.Dispose()
     End Sub
 	
     Public Sub DrawiT1()
@@ -55,9 +52,6 @@ myErr:
         ' The clear must come first: EchellesXY draws the axes, and the curve is then drawn over
         ' them.
         myGraphics.Clear(PicMain.BackColor)
-        Dim Pth1 As System.Drawing.Drawing2D.GraphicsPath = New System.Drawing.Drawing2D.GraphicsPath()
-        Dim Pth2 As System.Drawing.Drawing2D.GraphicsPath = New System.Drawing.Drawing2D.GraphicsPath()
-        Dim myPen As New System.Drawing.Pen(System.Drawing.Color.BlueViolet, 1.0F)
         Dim a2 As Short
         Dim nath As Short
         Dim sNetth As Short
@@ -75,7 +69,7 @@ myErr:
         ' The left, top, width and height passed here are the margins computed above, in the same
         ' order TraceCourb2DPicX expects.
         TraceCourb2DPicX(xE0C, yE0C, sNetth, l1, nath, a2, 7, Ipoints, iCpntsC, 10)
-        myGraphics.Dispose() : myPen.Dispose() : Pth1.Dispose() : Pth2.Dispose()
+        myGraphics.Dispose()
     End Sub
 
 	

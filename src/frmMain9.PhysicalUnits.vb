@@ -10,11 +10,9 @@ Partial Class frmMain9
         Dim pColore1 As Color, bmp1 As New Bitmap(PicMain.Image)
         On Error GoTo ErrorHandl
         'Look to the color of a certain coordinates on the bmp1 image
-        Dim pColorB1 As Short, pColorG1 As Short, pColorR1 As Short, pPixelA1 As Short
-        Dim pColorB, pColorG, pColorR, pPixelA, iBc, xprint As Integer
-        Dim jTest As Integer = 0
-        Dim pColorBmin, pColorGmin, pColorRmin, pColorMmin As Integer
-        Dim Mmin, minmin, iMin, TMP1 As Integer
+        Dim pColorB, pColorG, pColorR, iBc As Integer
+        Dim pColorBmin, pColorGmin, pColorRmin As Integer
+        Dim Mmin, minmin As Integer
         Dim Xdp, Ydp As Integer
         Xdp = Xd : Ydp = Yd - (jh)
         ' Converts control coordinates to bitmap pixels and rounds to the nearest integer, e.g. Xd
@@ -22,7 +20,6 @@ Partial Class frmMain9
         Xdp = Xdp * ScaleW : Ydp = Ydp * ScaleH
         If Ydp < 0 Then Ydp = 0
         If Xdp < 0 Then Xdp = 0
-        bmp1.GetPixel(Xdp, Ydp)
         pColore1 = bmp1.GetPixel(Xdp, Ydp)
         pColorB = Math.Abs(CInt(pColore1.B) - pColor.B) : pColorG = Math.Abs(CInt(pColore1.G) - pColor.G) : pColorR = Math.Abs(CInt(pColore1.R) - pColor.R)
         ' Starting minima of 256 sit above the largest channel difference (255), so the first
@@ -32,11 +29,9 @@ Partial Class frmMain9
         pColorRmin = 256
         minmin = pColorBmin + pColorGmin + pColorRmin
         Mmin = pColorB + pColorG + pColorR
-        iMin = 0
         ' Each pass tests the row read before it: for jh = 3 this is 6 passes, testing rows Yd - 3
         ' through Yd + 2.
-        TMP1 = 2 * jh - 1
-        For iBc = 1 To TMP1 + 1
+        For iBc = 1 To 2 * jh
             Select Case iTpClr - 1
                 Case 0
                     If pColorB < pColorBmin And pColorG < pColorGmin Then
@@ -74,17 +69,14 @@ Partial Class frmMain9
         Dim pColore1 As Color, bmp1 As New Bitmap(PicMain.Image)
         On Error GoTo ErrorHandl
         'Look to the color of a certain coordinates on the bmp1 image
-        Dim pColorB1 As Short, pColorG1 As Short, pColorR1 As Short, pPixelA1 As Short
-        Dim pColorB, pColorG, pColorR, pPixelA, iBc, xprint As Integer
-        Dim jTest As Integer = 0
-        Dim pColorBmin, pColorGmin, pColorRmin, pColorMmin As Integer
-        Dim Mmin, minmin, iMin, TMP1 As Integer
+        Dim pColorB, pColorG, pColorR, iBc As Integer
+        Dim pColorBmin, pColorGmin, pColorRmin As Integer
+        Dim Mmin, minmin As Integer
         Dim Xdp, Ydp As Integer
         Xdp = Xd : Ydp = Yd - (jh)
         Xdp = Xdp * ScaleW : Ydp = Ydp * ScaleH
         If Ydp < 0 Then Ydp = 0
         If Xdp < 0 Then Xdp = 0
-        bmp1.GetPixel(Xdp, Ydp)
         pColore1 = bmp1.GetPixel(Xdp, Ydp)
         pColorB = Math.Abs(CInt(pColore1.B) - pColor.B) : pColorG = Math.Abs(CInt(pColore1.G) - pColor.G) : pColorR = Math.Abs(CInt(pColore1.R) - pColor.R)
         pColorBmin = 256
@@ -92,9 +84,7 @@ Partial Class frmMain9
         pColorRmin = 256
         minmin = pColorBmin + pColorGmin + pColorRmin
         Mmin = pColorB + pColorG + pColorR
-        iMin = 0
-        TMP1 = 2 * jh - 1
-        For iBc = 1 To TMP1 + 1
+        For iBc = 1 To 2 * jh
             ' Strict comparison, so on a tie the row found first (higher up) is kept.
             If Mmin < minmin Then
                 minmin = Mmin : pColorBmin = pColorB : pColorGmin = pColorG : pColorRmin = pColorR
@@ -111,11 +101,6 @@ Partial Class frmMain9
     End Sub
 
     Sub TestXY1()
-        'declaration
-        Dim step3 As Object
-        Dim Point1 As New System.Drawing.Drawing2D.GraphicsPath
-        Dim Point2 As New System.Drawing.Drawing2D.GraphicsPath
-        Dim pBlue As New Pen(Color.BlueViolet, 1.0!)
         On Error GoTo ErrorHandl
         ' Each pass reads point i + 1, so xPt1 and yPt1 need nTpts + 1 entries.
         For i = 0 To nTpts - 1
@@ -123,7 +108,7 @@ Partial Class frmMain9
             DrawEllips(Pens.DarkCyan, xPt1(i) - 3, yPt1(i) - 3, 6, 6)
         Next i
         iPCorr = 9 : iCpoint2 = 1 : iLigne = 0 : iLigne1 = 0 : iLigne2 = 0
-ErrorHandl: Point1.Dispose() : Point2.Dispose() : pBlue.Dispose() : Exit Sub
+ErrorHandl: Exit Sub
     End Sub
 
     ''' <summary>
@@ -134,10 +119,6 @@ ErrorHandl: Point1.Dispose() : Point2.Dispose() : pBlue.Dispose() : Exit Sub
         End If : Me.Cursor = Cursors.Cross
     End Sub
     Public Sub EchPhys(ByVal S1 As Single, ByVal S2 As Single, ByVal S3 As Single, ByVal S4 As Single, ByVal s5 As Single, ByVal s6 As Single, ByVal s7 As Single, ByVal s8 As Single)
-        'declaration
-        Dim InputN, InputA, x, y, step3, Fx, xP, yP As Double
-
-        Dim asuite As String
         On Error GoTo ErrorHandl
         x2EchX1 = S1 : y2EchX1 = S2 : x2EchX2 = S3 : y2EchX2 = S4
         x2EchY1 = s5 : y2EchY1 = s6 : x2EchY2 = s7 : y2EchY2 = s8
@@ -190,9 +171,6 @@ L11:        FileOpen(3, "ResPhys02.TXT", OpenMode.Output)
 ErrorHandl: Exit Sub
     End Sub
     Public Sub EchPhys2A(ByVal S1 As Single, ByVal S2 As Single, ByVal S3 As Single, ByVal S4 As Single, ByVal s5 As Single, ByVal s6 As Single, ByVal s7 As Single, ByVal s8 As Single)
-        'declaration
-        Dim InputN, InputA, x, y, step3, Fx, xP, yP As Double
-        Dim asuite As String
         ' Both run before S1..s8 are stored, so they still see the previous x2Ech/y2Ech values.
         DataSave()
         Deformation()
@@ -251,9 +229,6 @@ L11:        FileOpen(3, "ResPhys02.TXT", OpenMode.Output)
         ABB.Lguid.Text = sHelp9 : If bPointInfoShow = False Then bPointInfoShow = True : pointinfo.Show()
     End Sub
     Public Sub EchPhys2(ByVal S1 As Single, ByVal S2 As Single, ByVal S3 As Single, ByVal S4 As Single, ByVal s5 As Single, ByVal s6 As Single, ByVal s7 As Single, ByVal s8 As Single)
-        'declaration
-        Dim InputN, InputA, x, y, step3, Fx, xP, yP As Double
-        Dim asuite As String
         DataSave()
         On Error GoTo ErrorHandl
         x2EchX1 = S1 : y2EchX1 = S2 : x2EchX2 = S3 : y2EchX2 = S4

@@ -4,9 +4,6 @@ Partial Friend Class frmMain9
 
     Sub ReTraceDs()
         Dim g As Graphics = PicMain.CreateGraphics
-        Dim gp As Drawing2D.GraphicsPath = New Drawing2D.GraphicsPath
-        Dim GpB As Drawing2D.GraphicsPath = New Drawing2D.GraphicsPath
-        Dim lineBv As New Pen(Color.BlueViolet, 2)
 
         ' Any error ends drawing quietly and keeps what was already drawn.
         On Error GoTo a
@@ -20,13 +17,10 @@ Partial Friend Class frmMain9
             If i > 0 Then g.DrawLine(Pens.Blue, xPt(i), yPt(i), xPt(i - 1), yPt(i - 1))
         Next
 a:
-        g.Dispose() : gp.Dispose() : GpB.Dispose() : lineBv.Dispose()
+        g.Dispose()
     End Sub
     Sub ReTrace1s()
         Dim g As Graphics = PicMain.CreateGraphics
-        Dim gp As New Drawing2D.GraphicsPath
-        Dim GpB As New Drawing2D.GraphicsPath
-        Dim lineBv As New Pen(Color.BlueViolet, 2)
 
         On Error GoTo a
         For i = 1 To NumL
@@ -37,13 +31,9 @@ a:
             If i > 0 Then g.DrawLine(Pens.Blue, xPt(i), yPt(i), xPt(i - 1), yPt(i - 1))
         Next
 a:
-        g.Dispose() : gp.Dispose() : GpB.Dispose() : lineBv.Dispose()
+        g.Dispose()
     End Sub
     Sub ReTracePART3()
-        Dim gp As New Drawing2D.GraphicsPath
-        Dim GpB As New Drawing2D.GraphicsPath
-        Dim lineBv As New Pen(Color.BlueViolet, 2)
-
         On Error GoTo a
         i = iCpoint
         ' This needs indexes iCpoint - 1 to iCpoint + 1 inside xPt1; an index past the end jumps
@@ -52,10 +42,6 @@ a:
 a:
     End Sub
     Sub ReTracePART3FND()
-        Dim gp As New Drawing2D.GraphicsPath
-        Dim GpB As New Drawing2D.GraphicsPath
-        Dim lineBv As New Pen(Color.BlueViolet, 2)
-
         On Error GoTo a
         For i = 1 To nTpts
             ' Skipping iCpoint and iCpoint + 1 leaves out both segments that touch point iCpoint
@@ -84,9 +70,6 @@ a:
         iFoisRetrace += 1
         Bm2 = Bm1
         PicMain.BackgroundImage = Bm2
-        Dim gp As New Drawing2D.GraphicsPath
-        Dim GpB As New Drawing2D.GraphicsPath
-        Dim lineBv As New Pen(Color.Blue, 2)
 
         On Error GoTo a
         For i = 1 To nTpts
@@ -99,9 +82,6 @@ a:
     End Sub
     Sub ReTracePART3Ds()
         Dim g As Graphics = PicMain.CreateGraphics
-        Dim gp As New Drawing2D.GraphicsPath
-        Dim GpB As New Drawing2D.GraphicsPath
-        Dim lineBv As New Pen(Color.BlueViolet, 2)
 
         On Error GoTo a
         For i = 1 To nTpts
@@ -111,7 +91,7 @@ a:
 
         Next
 a:
-        g.Dispose() : gp.Dispose() : GpB.Dispose() : lineBv.Dispose()
+        g.Dispose()
     End Sub
     Private Sub PicMain_Click(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub
@@ -149,10 +129,6 @@ Etape:
         NETTOIIMG()
         On Error GoTo a
         iFoisRetrace = 0
-
-        Dim gp As New Drawing2D.GraphicsPath
-        Dim GpB As New Drawing2D.GraphicsPath
-        Dim lineBv As New Pen(Color.BlueViolet, 1)
 
         iDBLCLK = 1
         ' Moving iPCorr1 from 13 to 15 lets later presses reach TrouvePoint, while iPCorr = 9 and
@@ -207,7 +183,6 @@ a:
         iMouveRect = 1 ' pour aller seulement sur le double click
         If IpriseColor = 1 Then
             Dim TblI As Bitmap = New Bitmap(PicMain.BackgroundImage)
-            TblI.GetPixel(EventArgs.X * ScaleW, EventArgs.Y * ScaleH)
             ' Click coordinates are in control pixels and are scaled to image pixels, e.g. ScaleW
             ' = 2 turns x = 100 into pixel 200.
             crbColor = TblI.GetPixel(EventArgs.X * ScaleW, EventArgs.Y * ScaleH)
@@ -231,13 +206,8 @@ a:
             End If
 
         End If
-        Dim gp As New Drawing2D.GraphicsPath
-        Dim GpB As New Drawing2D.GraphicsPath
-        Dim lineBv As New Pen(Color.BlueViolet, 1)
 
         On Error GoTo a
-        lineBv.Color = Color.BlueViolet
-        lineBv.Width = 2
         If iEtape1 = 1 Then
             If iPCorr = 9 And iPCorr1 = 15 And iLissage <> 1 Then
 

@@ -90,9 +90,6 @@ Partial Friend Class frmMain9
 
     Private Sub PicMain_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
         Dim grPic As System.Drawing.Graphics = PicMain.CreateGraphics
-        Dim GPath As New Drawing2D.GraphicsPath
-        Dim GPath1 As New Drawing2D.GraphicsPath
-        Dim ubPen2 As New Pen(System.Drawing.Color.BlueViolet, 1)
 
         iDBLCLK = 1
         ' Ends dragging of a grabbed point: 15 stops MouseMove from moving it, then the picture is
@@ -121,12 +118,6 @@ Partial Friend Class frmMain9
 
     End Sub
     Sub TestXY2()
-
-
-        Dim GPath As New Drawing2D.GraphicsPath
-        Dim GPath1 As New Drawing2D.GraphicsPath
-        Dim ubPen2 As New Pen(System.Drawing.Color.BlueViolet, 1)
-
         ' Stops one short of nTpts because each step reads point i + 1; the last point gets a
         ' segment end but no circle.
         For i = 0 To nTpts - 1
@@ -139,12 +130,6 @@ Partial Friend Class frmMain9
     Private Sub PicMain_MouseDown(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
         Dim grPic As System.Drawing.Graphics = PicMain.CreateGraphics
         'activation du point d'enntrer faire i + 1
-        Dim GPath As New Drawing2D.GraphicsPath
-        Dim GPath1 As New Drawing2D.GraphicsPath
-        Dim ubPen2 As New Pen(System.Drawing.Color.BlueViolet, 1)
-
-        ubPen2.Color = Color.BlueViolet
-        ubPen2.Width = 1
 
         If iEtape1 = 1 Then
 
@@ -257,7 +242,7 @@ Partial Friend Class frmMain9
 
         End If
 
-        grPic.Dispose() : GPath.Dispose() : GPath1.Dispose() : ubPen2.Dispose()
+        grPic.Dispose()
     End Sub
     Sub TrouvePoint(ByRef xpN As Single, ByRef ypN As Single)
         ' Any error leaves the loop and ends the search with nothing grabbed.
@@ -399,7 +384,6 @@ Partial Friend Class frmMain9
     End Sub
 
     Public Sub CollerUneImage()
-        Dim Img As Object
 
     End Sub
 
@@ -408,9 +392,6 @@ Partial Friend Class frmMain9
         ' Clears the picture and resets the background before drawing; DrawiTD draws the same axes
         ' and curve over whatever is already shown.
         grPic.Clear(PicMain.BackColor) 'nettoyage du graphique
-        Dim GPath As New Drawing2D.GraphicsPath
-        Dim GPath1 As New Drawing2D.GraphicsPath
-        Dim ubPen2 As New Pen(System.Drawing.Color.BlueViolet, 1)
         PicMain.BackgroundImage = VOLET.PicMain1.Image
 
         ' Any error, such as a missing RCT label or a value too large for Short, ends the redraw
@@ -431,11 +412,6 @@ Partial Friend Class frmMain9
 
     End Sub
     Public Sub DrawiTD()
-        Dim grPic As System.Drawing.Graphics = PicMain.CreateGraphics
-        Dim GPath As New Drawing2D.GraphicsPath
-        Dim GPath1 As New Drawing2D.GraphicsPath
-        Dim ubPen2 As New Pen(System.Drawing.Color.BlueViolet, 1)
-
         On Error GoTo 20 'En cas d'erreur
 
         Dim la, L0 As Short
@@ -452,11 +428,6 @@ Partial Friend Class frmMain9
     End Sub
 
     Public Sub DrawiT2()
-        Dim grPic As System.Drawing.Graphics = PicMain.CreateGraphics
-        Dim GPath As New Drawing2D.GraphicsPath
-        Dim GPath1 As New Drawing2D.GraphicsPath
-        Dim ubPen2 As New Pen(System.Drawing.Color.BlueViolet, 1)
-
         On Error GoTo 20 'En cas d'erreur
 
         Dim la, L0 As Short

@@ -3,9 +3,6 @@ Partial Class frmMain9
 
 	Public Sub DrawiT1D()
 		PicMain.BackgroundImage = Nothing
-		Dim newGraphicsPath As New System.Drawing.Drawing2D.GraphicsPath
-		Dim myPath As New System.Drawing.Drawing2D.GraphicsPath
-		Dim myPen As New System.Drawing.Pen(System.Drawing.Color.BlueViolet, 1)
 		Dim mgLC, mgTC, mgHC As Short
 		mgLC = RCT(13).Left - 200
 		mgTC = RCT(13).Width - xE0C
@@ -30,9 +27,6 @@ Partial Class frmMain9
 		Dim X2, Y2 As Single
 		Dim Y1, X1 As Single
 		Dim Y3, X3 As Single
-		Dim newGraphicsPath As New System.Drawing.Drawing2D.GraphicsPath
-		Dim myPath As New System.Drawing.Drawing2D.GraphicsPath
-		Dim myPen As New System.Drawing.Pen(System.Drawing.Color.BlueViolet, 1)
 		
 		X = mgL
 		Y = mgT
@@ -170,9 +164,6 @@ LabErr:
 	''' least nTpts+1 entries.
 	''' </summary>
 	Public Sub TraceCourb2DPicXD(ByRef xE0 As Short, ByRef yE0 As Short, ByRef imgL As Short, ByRef imgW As Short, ByRef imgT As Short, ByRef imgH As Short, ByRef iCouleur As Short, ByRef Ipnts As Short, ByRef iCpnts As Short, ByRef rCircle As Short)
-		Dim newGraphicsPath As New System.Drawing.Drawing2D.GraphicsPath
-		Dim myPath As New System.Drawing.Drawing2D.GraphicsPath
-		Dim myPen As New System.Drawing.Pen(System.Drawing.Color.BlueViolet, 1)
 		On Error GoTo Labsor
 		Wox = imgW - xE0
 		Hoy = imgH - yE0
@@ -207,10 +198,6 @@ Labsor:
 		' The counter is incremented before the error handler, so it also counts failed redraws.
 		iFoisRetrace = iFoisRetrace + 1
 		On Error GoTo Labsor
-		Dim newGraphicsPath As New System.Drawing.Drawing2D.GraphicsPath
-		Dim myPath As New System.Drawing.Drawing2D.GraphicsPath
-		Dim myPen As New System.Drawing.Pen(System.Drawing.Color.BlueViolet, 2)
-		myPen.DashStyle = System.Drawing.Drawing2D.DashStyle.Dot
 		
 		' Redraws the two segments meeting at point iNumPoint+1. This needs xPt and yPt up to
 		' index iNumPoint+2.
@@ -224,9 +211,6 @@ Labsor:
 	Public Sub ReTraceFND()
 		iFoisRetrace = iFoisRetrace + 1
 		On Error GoTo Labsor
-		Dim newGraphicsPath As New System.Drawing.Drawing2D.GraphicsPath
-		Dim myPath As New System.Drawing.Drawing2D.GraphicsPath
-		Dim myPen As New System.Drawing.Pen(System.Drawing.Color.BlueViolet, 2)
 		
 		For i = 1 To NumL
 			' Points iNumPoint+1 and iNumPoint+2 get no box, no cross and no link to their
@@ -262,10 +246,6 @@ Labsor:
 		iFoisRetrace = iFoisRetrace + 1
 		Bm2 = BwB
 		PicMain.BackgroundImage = Bm2
-		
-		Dim newGraphicsPath As New System.Drawing.Drawing2D.GraphicsPath
-		Dim myPath As New System.Drawing.Drawing2D.GraphicsPath
-		Dim myPen As New System.Drawing.Pen(System.Drawing.Color.BlueViolet, 2)
 		
 		For i = 1 To NumL
 			DrawRct(System.Drawing.Pens.Violet, xPt(i) - RecWT, yPt(i) - RecHT, 2 * RecWT, 2 * RecHT)

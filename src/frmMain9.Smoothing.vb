@@ -14,9 +14,6 @@ Partial Class frmMain9
     ''''''''''''''''DECLARATION DU MODULE DE SAISIE MANUELE DES POINTï¿½S'''''''''''''
 
     Private Sub PicMain_MouseMove1(ByVal sender As Object, ByVal EventArgs As System.Windows.Forms.MouseEventArgs) Handles PicMain.MouseMove
-        Dim Color1 As Color
-        Dim Bm As Bitmap
-
         If iCoordPhys = 1 Then
             ToPhys(EventArgs.X, EventArgs.Y)
         Else
@@ -27,15 +24,6 @@ Partial Class frmMain9
             If iCasRect = 4 Then
                 BougeE(EventArgs.X - Xposed)
             End If
-            ' A move off the picture, as a drag past its edge, reads no pixel.
-            If PicMain.BackgroundImage Is Nothing OrElse Not New Rectangle(Point.Empty, PicMain.BackgroundImage.Size).Contains(EventArgs.Location) Then
-            Else
-                Bm = New Bitmap(PicMain.BackgroundImage)
-                Bm.GetPixel(EventArgs.X, EventArgs.Y)
-                Color1 = Bm.GetPixel(EventArgs.X, EventArgs.Y)
-                Bm.Dispose()
-            End If
-
             If iEtape1 = 1 Then
                 If iLigne = 1 And iLigne1 = 1 Then
                     ' Rubber-band line from the last fixed point to the cursor.
@@ -169,12 +157,9 @@ Partial Class frmMain9
     Sub PiqueColor(ByVal xPic As Int32, ByVal yPic As Int32, ByVal PicName As PictureBox)
         Dim SelColor As Color
         Dim aBitMap As System.Drawing.Bitmap
-        Dim iPx, iPy As Int32
 
         aBitMap = New Bitmap(PicName.Image)
-        iPx = xPic : iPy = yPic
-        aBitMap.GetPixel(iPx, iPy)
-        SelColor = aBitMap.GetPixel(iPx, iPy)
+        SelColor = aBitMap.GetPixel(xPic, yPic)
         aBitMap.Dispose()
 
     End Sub
@@ -219,14 +204,8 @@ L0:
     End Sub
 
     Sub RplcImage()
-        Dim CourS1 As Drawing2D.GraphicsPath
-        Dim CourS0 As Drawing2D.GraphicsPath
         Dim Gr3 As Graphics
         Dim i As Int32
-        Dim Pen1 As Pen
-        CourS1 = New System.Drawing.Drawing2D.GraphicsPath
-        CourS0 = New System.Drawing.Drawing2D.GraphicsPath
-        Pen1 = New Pen(Color.Blue, 1)
         ColerImage()
         Gr3 = PicMain.CreateGraphics
         ' xPt and yPt must hold indices 0 to 10. CreateGraphics draws on the control surface, so
@@ -237,7 +216,7 @@ L0:
             Gr3.DrawLine(Pens.Violet, xPt(i), yPt(i) - RecHT, xPt(i), yPt(i) + RecHT)
             If i > 0 Then Gr3.DrawLine(Pens.Violet, xPt(i), yPt(i), xPt(i - 1), yPt(i - 1))
         Next i
-        Gr3.Dispose() : Pen1.Dispose() : CourS0.Dispose() : CourS1.Dispose()
+        Gr3.Dispose()
     End Sub
 
     Sub Lissage()
@@ -319,7 +298,6 @@ L0:
     End Sub
 
     Sub LissageBox1(ByVal iCLissage As Single)
-        Dim ObjetCol(1000) As Int64
         Dim i1, i2 As Int64
         Dim iHaut As Integer
         i1 = -1
