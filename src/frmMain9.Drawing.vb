@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-Imports System.Drawing.Printing
 Partial Friend Class frmMain9
     Inherits System.Windows.Forms.Form
 

@@ -4,7 +4,6 @@ Option Explicit On
 Imports VB = Microsoft.VisualBasic
 Imports System.Math
 Imports System.Drawing.Drawing2D
-Imports System.Drawing.Pen
 Partial Friend Class frmMain9
     Inherits System.Windows.Forms.Form
 
@@ -307,9 +306,9 @@ L1:
         uyy6 = 256
         uxx2 = 256
 
-        NmB = System.Math.Abs(CInt(myColor.B) - CInt(Pcolor.B))
-        NmV = System.Math.Abs(CInt(myColor.G) - CInt(Pcolor.G))
-        NmR = System.Math.Abs(CInt(myColor.R) - CInt(Pcolor.R))
+        NmB = System.Math.Abs(CInt(myColor.B) - Pcolor.B)
+        NmV = System.Math.Abs(CInt(myColor.G) - Pcolor.G)
+        NmR = System.Math.Abs(CInt(myColor.R) - Pcolor.R)
 
         uyy2 = 2 * hiu - 1
         ' Each pass tests the row read before it, so the last pass tests row Yd + hiu - 1 and
@@ -333,9 +332,9 @@ L1:
             yp1 = yp1 * ScaleH
             myColor = bmp1.GetPixel(xp1, yp1)
 
-            NmB = System.Math.Abs(CInt(myColor.B) - CInt(Pcolor.B))
-            NmV = System.Math.Abs(CInt(myColor.G) - CInt(Pcolor.G))
-            NmR = System.Math.Abs(CInt(myColor.R) - CInt(Pcolor.R))
+            NmB = System.Math.Abs(CInt(myColor.B) - Pcolor.B)
+            NmV = System.Math.Abs(CInt(myColor.G) - Pcolor.G)
+            NmR = System.Math.Abs(CInt(myColor.R) - Pcolor.R)
 
 
         Next i

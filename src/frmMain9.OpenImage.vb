@@ -249,8 +249,8 @@ Partial Friend Class frmMain9
                 Clipboard.SetDataObject(PicMain.BackgroundImage)
 
                 If Clipboard.GetDataObject.GetDataPresent(DataFormats.Bitmap) Then
-                    PicMain.BackgroundImage = CType(Clipboard.GetDataObject.GetData(DataFormats.Bitmap), Image)
-                    VOLET.PicMain1.BackgroundImage = CType(Clipboard.GetDataObject.GetData(DataFormats.Bitmap), Image)
+                    PicMain.BackgroundImage = Clipboard.GetDataObject.GetData(DataFormats.Bitmap)
+                    VOLET.PicMain1.BackgroundImage = Clipboard.GetDataObject.GetData(DataFormats.Bitmap)
 
                 Else
                     ' iLanguage 1, 2 and 3 pick the French, Arabic and English message; any other

@@ -263,7 +263,7 @@ Partial Friend Class frmMain9
             ' click; the lowest matching index wins.
             If xPt1(i) >= x11 And xPt1(i) < x22 And yPt1(i) >= y11 And yPt1(i) < y22 Then
                 Cursor = System.Windows.Forms.Cursors.Cross
-                iCpoint = CInt(i)
+                iCpoint = i
                 ' 13 marks a point as grabbed: MouseMove then drags xPt1(iCpoint) and a
                 ' double-click turns 13 into 15 and redraws.
                 iPCorr1 = 13
@@ -405,7 +405,7 @@ Partial Friend Class frmMain9
         L0 = RCT(14).Height - yE0C
         Lzo = RCT(13).Top - 10
 
-        EchellesXY(xE0C, yE0C, la, Lzo, 3, 9, 12, 20, 10, L0, lx, xMinim, xMaxim, yMinim, yMaxim, CStr(sXvariable), sYvariable) 'x0,y0;la,lo;
+        EchellesXY(xE0C, yE0C, la, Lzo, 3, 9, 12, 20, 10, L0, lx, xMinim, xMaxim, yMinim, yMaxim, sXvariable, sYvariable) 'x0,y0;la,lo;
         TraceCourb2DPicX(xE0C, yE0C, la, lx, Lzo, L0, 7, Ipoints, iCpntsC, 10)
 
 20:
@@ -421,7 +421,7 @@ Partial Friend Class frmMain9
         L0 = RCT(14).Height - yE0C
         Lzo = RCT(13).Top - 10
 
-        EchellesXY(xE0C, yE0C, la, Lzo, 3, 9, 12, 20, 10, L0, lx, xMinim, xMaxim, yMinim, yMaxim, CStr(sXvariable), sYvariable) 'x0,y0;la,lo;
+        EchellesXY(xE0C, yE0C, la, Lzo, 3, 9, 12, 20, 10, L0, lx, xMinim, xMaxim, yMinim, yMaxim, sXvariable, sYvariable) 'x0,y0;la,lo;
         TraceCourb2DPicX(xE0C, yE0C, la, lx, Lzo, L0, 7, Ipoints, iCpntsC, 10)
 
 20:
@@ -437,7 +437,7 @@ Partial Friend Class frmMain9
         L0 = RCT(14).Height - yE0C
         Lzo = RCT(13).Top - 10
 
-        EchellesXY(xE0C, yE0C, la, Lzo, 3, 9, 12, 20, 10, L0, lx, xMinim, xMaxim, yMinim, yMaxim, CStr(sXvariable), sYvariable) 'x0,y0;la,lo;
+        EchellesXY(xE0C, yE0C, la, Lzo, 3, 9, 12, 20, 10, L0, lx, xMinim, xMaxim, yMinim, yMaxim, sXvariable, sYvariable) 'x0,y0;la,lo;
         TraceCourb2DPicX(xE0C, yE0C, la, lx, Lzo, L0, 7, Ipoints, iCpntsC, 10)
 
 20:

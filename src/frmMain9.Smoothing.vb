@@ -1,5 +1,4 @@
 Option Explicit On
-Imports TELSAZA.frmMain9
 Partial Class frmMain9
     Inherits System.Windows.Forms.Form
 

@@ -1,6 +1,4 @@
-Imports System.Collections.ArrayList
 Imports System.Drawing.Drawing2D
-Imports System.Drawing.Graphics
 
 Partial Friend Class frmMain9 : Inherits System.Windows.Forms.Form
     'DEBUT PARTIE DECLARATIONS ET VARIABLES
