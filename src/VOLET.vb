@@ -226,7 +226,7 @@ err_Image3B_Click:
             frmMain9.iPCorr1 = 15
             Label2.Text = frmMain9.sTxtDeplace
             Button4.Text = frmMain9.sBtnDeplace
-            frmMain9.DesableBox()
+            frmMain9.DisableBox()
         Else
             ComboBox1.Visible = True
             Button4.Image = Image5.Image
@@ -263,7 +263,7 @@ err_Image3B_Click:
         frmMain9.iPCorr1 = 0
         frmMain9.GoToEtape(4)
 
-        frmMain9.DesableBox()
+        frmMain9.DisableBox()
         frmMain9.ApprocheButton()
 
         ABB.Lguid.Text = frmMain9.sHelp8

@@ -379,7 +379,7 @@ Partial Friend Class frmMain9
 
         Dim gD As System.Drawing.Graphics
         Dim Valint As String
-        Dim F70X, mgL0, rx0, ry0, dRx, dRY As Single
+        Dim Graduation, mgL0, rx0, ry0, dRx, dRY As Single
         Dim mgT0, gs6, gs7, gs8, gs9 As Single
         Dim sW, sH As Single
 
@@ -481,10 +481,10 @@ Partial Friend Class frmMain9
 
             For i = 1 To 6
                 ' Six labels mark 0%, 20% … 100% of the range.
-                F70X = Xmin + 0.2 * (i - 1) * (Xmax - Xmin) ' ICI C REEL
+                Graduation = Xmin + 0.2 * (i - 1) * (Xmax - Xmin) ' ICI C REEL
 
                 ' Str puts a leading space before non-negative numbers.
-                Valint = Str(F70X)
+                Valint = Str(Graduation)
                 If i = 6 Then
                     ' The last label is shifted 30 px left of the even spacing. Example: with mgW
                     ' = 600, labels sit at mgL + 80, 180 … 480, then at mgL + 550.
@@ -499,23 +499,23 @@ Partial Friend Class frmMain9
                 For j = 1 To 21
                     ' j1 ends at the last "E" within the first 21 characters, or 0 if there is
                     ' none.
-                    If Mid(Str(F70X), j, 1) = "E" Then j1 = j
+                    If Mid(Str(Graduation), j, 1) = "E" Then j1 = j
 
                 Next
                 If j1 > 0 Then
                     ' This keeps the first six characters and the exponent. Example: "
                     ' 1.234567E-05" gives " 1.234E-05".
-                    Valint = Mid(Str(F70X), 1, 6) & Mid(Str(F70X), j1, 5)
+                    Valint = Mid(Str(Graduation), 1, 6) & Mid(Str(Graduation), j1, 5)
                     gD.DrawString(Valint, Me.Font, Drawing.Brushes.Blue, gs6, gs8)
                 Else
-                    If F70X = 0 Then
+                    If Graduation = 0 Then
 
                         gD.DrawString("0.000", Me.Font, Drawing.Brushes.Blue, gs6, gs8)
                     Else
 
-                        If Val(F70X) >= 0 And Val(F70X) <= 1 Then
+                        If Val(Graduation) >= 0 And Val(Graduation) <= 1 Then
 
-                        ElseIf Val(F70X) <= 0 And Val(F70X) >= -1 Then
+                        ElseIf Val(Graduation) <= 0 And Val(Graduation) >= -1 Then
 
                         Else
 
@@ -527,8 +527,8 @@ Partial Friend Class frmMain9
             Next
 
             For i = 1 To 6
-                F70X = Ymin + 0.2 * (i - 1) * (Ymax - Ymin) ' ICI C REEL
-                Valint = Str(F70X)
+                Graduation = Ymin + 0.2 * (i - 1) * (Ymax - Ymin) ' ICI C REEL
+                Valint = Str(Graduation)
 
                 gs6 = mgL + 4
 
@@ -539,20 +539,20 @@ Partial Friend Class frmMain9
                 j1 = 0
                 'afficher expo
                 For j = 1 To 21
-                    If Mid(Str(F70X), j, 1) = "E" Then j1 = j
+                    If Mid(Str(Graduation), j, 1) = "E" Then j1 = j
 
                 Next
                 If j1 > 0 Then
-                    Valint = Mid(Str(F70X), 1, 6) & Mid(Str(F70X), j1, 5)
+                    Valint = Mid(Str(Graduation), 1, 6) & Mid(Str(Graduation), j1, 5)
                     gD.DrawString(Valint, Me.Font, Drawing.Brushes.Blue, gs6, gs8)
                 Else
-                    If F70X = 0 Then
+                    If Graduation = 0 Then
 
                     Else
 
-                        If Val(F70X) >= 0 And Val(F70X) <= 1 Then
+                        If Val(Graduation) >= 0 And Val(Graduation) <= 1 Then
 
-                        ElseIf Val(F70X) <= 0 And Val(F70X) >= -1 Then
+                        ElseIf Val(Graduation) <= 0 And Val(Graduation) >= -1 Then
 
                         Else
 

@@ -52,11 +52,11 @@ Partial Friend Class frmMain9
     End Sub
 
 
-    Sub recZize(ByRef isiz As Short)
+    Sub recSize(ByRef isiz As Short)
         ' RecHing1 must hold at least 201 entries.
         For i = 0 To 200
-            RecHing1(i).Width_Renamed = isiz
-            RecHing1(i).Height_Renamed = isiz
+            RecHing1(i).Width = isiz
+            RecHing1(i).Height = isiz
         Next
     End Sub
 

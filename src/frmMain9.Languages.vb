@@ -52,23 +52,23 @@ myErr:
         ' The clear must come first: EchellesXY draws the axes, and the curve is then drawn over
         ' them.
         myGraphics.Clear(PicMain.BackColor)
-        Dim a2 As Short
-        Dim nath As Short
-        Dim sNetth As Short
-        Dim l1 As Short
+        Dim mgH As Short
+        Dim mgT As Short
+        Dim mgL As Short
+        Dim mgW As Short
 
         ' RCT must hold labels at indices 13 and 14, whose positions set the plot margins.
-        sNetth = RCT(13).Left - 200 'marge gauche
-        l1 = RCT(13).Width - xE0C 'marge droite
-        a2 = RCT(14).Height - yE0C 'marge inferieure
-        nath = RCT(13).Top - 10 'marge superieure
+        mgL = RCT(13).Left - 200 'marge gauche
+        mgW = RCT(13).Width - xE0C 'marge droite
+        mgH = RCT(14).Height - yE0C 'marge inferieure
+        mgT = RCT(13).Top - 10 'marge superieure
 
 
-        EchellesXY(xE0C, yE0C, sNetth, nath, 3, 9, 12, 20, 10, a2, l1, xMinim, xMaxim, yMinim, yMaxim, sXvariable, sYvariable)
+        EchellesXY(xE0C, yE0C, mgL, mgT, 3, 9, 12, 20, 10, mgH, mgW, xMinim, xMaxim, yMinim, yMaxim, sXvariable, sYvariable)
 
         ' The left, top, width and height passed here are the margins computed above, in the same
         ' order TraceCourb2DPicX expects.
-        TraceCourb2DPicX(xE0C, yE0C, sNetth, l1, nath, a2, 7, Ipoints, iCpntsC, 10)
+        TraceCourb2DPicX(xE0C, yE0C, mgL, mgW, mgT, mgH, 7, Ipoints, iCpntsC, 10)
         myGraphics.Dispose()
     End Sub
 

@@ -5,7 +5,7 @@ Imports System.IO
 Partial Friend Class frmMain9
     Inherits System.Windows.Forms.Form
     Private Structure AsShape
-        Dim Left_Renamed As Single, Top_Renamed As Single, Width_Renamed As Single, Height_Renamed As Single
+        Dim Left As Single, Top As Single, Width As Single, Height As Single
     End Structure
     Private Structure AsLine
         Dim X1 As Single, X2 As Single, Y1 As Single, Y2 As Single

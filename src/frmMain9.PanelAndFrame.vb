@@ -135,7 +135,7 @@ Partial Friend Class frmMain9
 
     End Sub
 
-    Public Sub DesableBox()
+    Public Sub DisableBox()
 
         LBLE.Visible = False
         LBLW.Visible = False

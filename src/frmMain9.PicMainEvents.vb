@@ -182,11 +182,11 @@ a:
         yposed = EventArgs.Y
         iMouveRect = 1 ' pour aller seulement sur le double click
         If IpriseColor = 1 Then
-            Dim TblI As Bitmap = New Bitmap(PicMain.BackgroundImage)
+            Dim bmp1 As Bitmap = New Bitmap(PicMain.BackgroundImage)
             ' Click coordinates are in control pixels and are scaled to image pixels, e.g. ScaleW
             ' = 2 turns x = 100 into pixel 200.
-            crbColor = TblI.GetPixel(EventArgs.X * ScaleW, EventArgs.Y * ScaleH)
-            TblI.Dispose()
+            crbColor = bmp1.GetPixel(EventArgs.X * ScaleW, EventArgs.Y * ScaleH)
+            bmp1.Dispose()
             ' Colour picking is one-shot, so a new button press is needed for each pick.
             IpriseColor = 0
             ' The dominant channel wins and ties fall to the later test, e.g. (200, 200, 50) gives

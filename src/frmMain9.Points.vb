@@ -320,8 +320,8 @@ Partial Friend Class frmMain9
                 yPt1(iCpoint) = eventArgs.Y
                 ReTracePART3()
                 'point de depart retour icone circulaire à renvoyer
-                RecHing1(1).Left_Renamed = xPt1(i) - RecHing1(1).Width_Renamed / 2
-                RecHing1(1).Top_Renamed = yPt1(i) - RecHing1(1).Height_Renamed / 2
+                RecHing1(1).Left = xPt1(i) - RecHing1(1).Width / 2
+                RecHing1(1).Top = yPt1(i) - RecHing1(1).Height / 2
             End If
             'dessin de étapes successives
             If iLigneC = 1 And iLigneC1 = 0 Then
@@ -398,15 +398,15 @@ Partial Friend Class frmMain9
         ' quietly at label 20.
         On Error GoTo 20 'En cas d'erreur
 
-        Dim la, L0 As Short
-        Dim lx, Lzo As Short
-        la = RCT(13).Left - 200   'coordonnés de fond Courbé
-        lx = RCT(13).Width - xE0C
-        L0 = RCT(14).Height - yE0C
-        Lzo = RCT(13).Top - 10
+        Dim mgL, mgH As Short
+        Dim mgW, mgT As Short
+        mgL = RCT(13).Left - 200   'coordonnés de fond Courbé
+        mgW = RCT(13).Width - xE0C
+        mgH = RCT(14).Height - yE0C
+        mgT = RCT(13).Top - 10
 
-        EchellesXY(xE0C, yE0C, la, Lzo, 3, 9, 12, 20, 10, L0, lx, xMinim, xMaxim, yMinim, yMaxim, sXvariable, sYvariable) 'x0,y0;la,lo;
-        TraceCourb2DPicX(xE0C, yE0C, la, lx, Lzo, L0, 7, Ipoints, iCpntsC, 10)
+        EchellesXY(xE0C, yE0C, mgL, mgT, 3, 9, 12, 20, 10, mgH, mgW, xMinim, xMaxim, yMinim, yMaxim, sXvariable, sYvariable)
+        TraceCourb2DPicX(xE0C, yE0C, mgL, mgW, mgT, mgH, 7, Ipoints, iCpntsC, 10)
 
 20:
 
@@ -414,15 +414,15 @@ Partial Friend Class frmMain9
     Public Sub DrawiTD()
         On Error GoTo 20 'En cas d'erreur
 
-        Dim la, L0 As Short
-        Dim lx, Lzo As Short
-        la = RCT(13).Left - 200   'coordonnés de fond Courbé
-        lx = RCT(13).Width - xE0C
-        L0 = RCT(14).Height - yE0C
-        Lzo = RCT(13).Top - 10
+        Dim mgL, mgH As Short
+        Dim mgW, mgT As Short
+        mgL = RCT(13).Left - 200   'coordonnés de fond Courbé
+        mgW = RCT(13).Width - xE0C
+        mgH = RCT(14).Height - yE0C
+        mgT = RCT(13).Top - 10
 
-        EchellesXY(xE0C, yE0C, la, Lzo, 3, 9, 12, 20, 10, L0, lx, xMinim, xMaxim, yMinim, yMaxim, sXvariable, sYvariable) 'x0,y0;la,lo;
-        TraceCourb2DPicX(xE0C, yE0C, la, lx, Lzo, L0, 7, Ipoints, iCpntsC, 10)
+        EchellesXY(xE0C, yE0C, mgL, mgT, 3, 9, 12, 20, 10, mgH, mgW, xMinim, xMaxim, yMinim, yMaxim, sXvariable, sYvariable)
+        TraceCourb2DPicX(xE0C, yE0C, mgL, mgW, mgT, mgH, 7, Ipoints, iCpntsC, 10)
 
 20:
     End Sub
@@ -430,15 +430,15 @@ Partial Friend Class frmMain9
     Public Sub DrawiT2()
         On Error GoTo 20 'En cas d'erreur
 
-        Dim la, L0 As Short
-        Dim lx, Lzo As Short
-        la = RCT(13).Left - 200   'coordonnés de fond Courbé
-        lx = RCT(13).Width - xE0C
-        L0 = RCT(14).Height - yE0C
-        Lzo = RCT(13).Top - 10
+        Dim mgL, mgH As Short
+        Dim mgW, mgT As Short
+        mgL = RCT(13).Left - 200   'coordonnés de fond Courbé
+        mgW = RCT(13).Width - xE0C
+        mgH = RCT(14).Height - yE0C
+        mgT = RCT(13).Top - 10
 
-        EchellesXY(xE0C, yE0C, la, Lzo, 3, 9, 12, 20, 10, L0, lx, xMinim, xMaxim, yMinim, yMaxim, sXvariable, sYvariable) 'x0,y0;la,lo;
-        TraceCourb2DPicX(xE0C, yE0C, la, lx, Lzo, L0, 7, Ipoints, iCpntsC, 10)
+        EchellesXY(xE0C, yE0C, mgL, mgT, 3, 9, 12, 20, 10, mgH, mgW, xMinim, xMaxim, yMinim, yMaxim, sXvariable, sYvariable)
+        TraceCourb2DPicX(xE0C, yE0C, mgL, mgW, mgT, mgH, 7, Ipoints, iCpntsC, 10)
 
 20:
     End Sub

@@ -3,14 +3,14 @@ Partial Class frmMain9
 
 	Public Sub DrawiT1D()
 		PicMain.BackgroundImage = Nothing
-		Dim mgLC, mgTC, mgHC As Short
-		mgLC = RCT(13).Left - 200
-		mgTC = RCT(13).Width - xE0C
-		Dim imgH As Short
-		imgH = RCT(14).Height - yE0C
-		mgHC = RCT(13).Top - 10
-		EchellesXY(xE0C, yE0C, mgLC, mgHC, 3, 9, 12, 20, 10, imgH, mgTC, xMinim, xMaxim, yMinim, yMaxim, sXvariable, sYvariable)
-		TraceCourb2DPicX(xE0C, yE0C, mgLC, mgTC, mgHC, imgH, 7, Ipoints, iCpntsC, 10)
+		Dim mgL, mgW, mgT As Short
+		mgL = RCT(13).Left - 200
+		mgW = RCT(13).Width - xE0C
+		Dim mgH As Short
+		mgH = RCT(14).Height - yE0C
+		mgT = RCT(13).Top - 10
+		EchellesXY(xE0C, yE0C, mgL, mgT, 3, 9, 12, 20, 10, mgH, mgW, xMinim, xMaxim, yMinim, yMaxim, sXvariable, sYvariable)
+		TraceCourb2DPicX(xE0C, yE0C, mgL, mgW, mgT, mgH, 7, Ipoints, iCpntsC, 10)
 		PicMain.Image = Bm2
 	End Sub
 	

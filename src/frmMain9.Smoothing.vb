@@ -33,8 +33,8 @@ Partial Class frmMain9
                     yPt1(iCpoint) = EventArgs.Y
                     ReTracePART3()
                     ' Centres the marker on the point: Left = x - width / 2.
-                    RecHing1(1).Left_Renamed = xPt1(i) - (RecHing1(1).Width_Renamed / 2)
-                    RecHing1(1).Top_Renamed = yPt1(i) - (RecHing1(1).Height_Renamed / 2)
+                    RecHing1(1).Left = xPt1(i) - (RecHing1(1).Width / 2)
+                    RecHing1(1).Top = yPt1(i) - (RecHing1(1).Height / 2)
                 End If
                 If iLigneC = 1 And iLigneC1 = 0 Then
                     ReTrace()
@@ -381,15 +381,15 @@ L0:
 
     End Sub
 
-    Private Sub Form1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmMain9_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
     End Sub
 
-    Private Sub Form1_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
+    Private Sub frmMain9_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
 
     End Sub
 
-    Private Sub Form1_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+    Private Sub frmMain9_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         CalculScales()
     End Sub
 
