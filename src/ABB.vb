@@ -56,11 +56,11 @@ Public Class ABB
         Select Case frmMain9.iLanguage
 
             Case 1
-                OpenFileDialog1.Filter = ("Fichiers d'image" & ("|*.bmp;*.jpg;*.gif;*.tif;*.tiff;*.png;*.wmf" & ("|Bitmap (*.bmp)|*.bmp" & ("|JPEG image (*.jpg)|*.jpg" & ("|Gif image (*.gif)|*.gif" & ("|Tif image (*.tif;*.tiff)|*.tif;*.tiff" & ("|PNG image (*.png)|*.png" & "|Windows metafile (*.wmf)|*.wmf")))))))
+                OpenFileDialog1.Filter = "Fichiers d'image|*.bmp;*.jpg;*.gif;*.tif;*.tiff;*.png;*.wmf|Bitmap (*.bmp)|*.bmp|JPEG image (*.jpg)|*.jpg|Gif image (*.gif)|*.gif|Tif image (*.tif;*.tiff)|*.tif;*.tiff|PNG image (*.png)|*.png|Windows metafile (*.wmf)|*.wmf"
             Case 2
-                OpenFileDialog1.Filter = ("الصور المعتمدة" & ("|*.bmp;*.jpg;*.gif;*.tif;*.tiff;*.png;*.wmf" & ("|Bitmap (*.bmp)|*.bmp" & ("|JPEG image (*.jpg)|*.jpg" & ("|Gif image (*.gif)|*.gif" & ("|Tif image (*.tif;*.tiff)|*.tif;*.tiff" & ("|PNG image (*.png)|*.png" & "|Windows metafile (*.wmf)|*.wmf")))))))
+                OpenFileDialog1.Filter = "الصور المعتمدة|*.bmp;*.jpg;*.gif;*.tif;*.tiff;*.png;*.wmf|Bitmap (*.bmp)|*.bmp|JPEG image (*.jpg)|*.jpg|Gif image (*.gif)|*.gif|Tif image (*.tif;*.tiff)|*.tif;*.tiff|PNG image (*.png)|*.png|Windows metafile (*.wmf)|*.wmf"
             Case 3
-                OpenFileDialog1.Filter = ("Image Files" & ("|*.bmp;*.jpg;*.gif;*.tif;*.tiff;*.png;*.wmf" & ("|Bitmap (*.bmp)|*.bmp" & ("|JPEG image (*.jpg)|*.jpg" & ("|Gif image (*.gif)|*.gif" & ("|Tif image (*.tif;*.tiff)|*.tif;*.tiff" & ("|PNG image (*.png)|*.png" & "|Windows metafile (*.wmf)|*.wmf")))))))
+                OpenFileDialog1.Filter = "Image Files|*.bmp;*.jpg;*.gif;*.tif;*.tiff;*.png;*.wmf|Bitmap (*.bmp)|*.bmp|JPEG image (*.jpg)|*.jpg|Gif image (*.gif)|*.gif|Tif image (*.tif;*.tiff)|*.tif;*.tiff|PNG image (*.png)|*.png|Windows metafile (*.wmf)|*.wmf"
 
         End Select
 
@@ -297,11 +297,11 @@ Public Class ABB
         Select Case frmMain9.iLanguage
 
             Case 1
-                OpenFileDialog1.Filter = ("Fichiers d'image" & ("|*.bmp;*.jpg;*.gif;*.tif;*.tiff;*.png;*.wmf" & ("|Bitmap (*.bmp)|*.bmp" & ("|JPEG image (*.jpg)|*.jpg" & ("|Gif image (*.gif)|*.gif" & ("|Tif image (*.tif;*.tiff)|*.tif;*.tiff" & ("|PNG image (*.png)|*.png" & "|Windows metafile (*.wmf)|*.wmf")))))))
+                OpenFileDialog1.Filter = "Fichiers d'image|*.bmp;*.jpg;*.gif;*.tif;*.tiff;*.png;*.wmf|Bitmap (*.bmp)|*.bmp|JPEG image (*.jpg)|*.jpg|Gif image (*.gif)|*.gif|Tif image (*.tif;*.tiff)|*.tif;*.tiff|PNG image (*.png)|*.png|Windows metafile (*.wmf)|*.wmf"
             Case 2
-                OpenFileDialog1.Filter = ("الصور المعتمدة" & ("|*.bmp;*.jpg;*.gif;*.tif;*.tiff;*.png;*.wmf" & ("|Bitmap (*.bmp)|*.bmp" & ("|JPEG image (*.jpg)|*.jpg" & ("|Gif image (*.gif)|*.gif" & ("|Tif image (*.tif;*.tiff)|*.tif;*.tiff" & ("|PNG image (*.png)|*.png" & "|Windows metafile (*.wmf)|*.wmf")))))))
+                OpenFileDialog1.Filter = "الصور المعتمدة|*.bmp;*.jpg;*.gif;*.tif;*.tiff;*.png;*.wmf|Bitmap (*.bmp)|*.bmp|JPEG image (*.jpg)|*.jpg|Gif image (*.gif)|*.gif|Tif image (*.tif;*.tiff)|*.tif;*.tiff|PNG image (*.png)|*.png|Windows metafile (*.wmf)|*.wmf"
             Case 3
-                OpenFileDialog1.Filter = ("Image Files" & ("|*.bmp;*.jpg;*.gif;*.tif;*.tiff;*.png;*.wmf" & ("|Bitmap (*.bmp)|*.bmp" & ("|JPEG image (*.jpg)|*.jpg" & ("|Gif image (*.gif)|*.gif" & ("|Tif image (*.tif;*.tiff)|*.tif;*.tiff" & ("|PNG image (*.png)|*.png" & "|Windows metafile (*.wmf)|*.wmf")))))))
+                OpenFileDialog1.Filter = "Image Files|*.bmp;*.jpg;*.gif;*.tif;*.tiff;*.png;*.wmf|Bitmap (*.bmp)|*.bmp|JPEG image (*.jpg)|*.jpg|Gif image (*.gif)|*.gif|Tif image (*.tif;*.tiff)|*.tif;*.tiff|PNG image (*.png)|*.png|Windows metafile (*.wmf)|*.wmf"
 
 
         End Select

@@ -255,12 +255,12 @@ Partial Friend Class frmMain9
                 Else
                     ' iLanguage 1, 2 and 3 pick the French, Arabic and English message; any other
                     ' value shows nothing.
-                    Select Case iLanguage - 1
-                        Case 0
-                            MsgBox("le 'Clipboard' ne contient pas de bitmap!", 0)
+                    Select Case iLanguage
                         Case 1
-                            MsgBox("لا تحتوي الحافظة على صورة ", 0)
+                            MsgBox("le 'Clipboard' ne contient pas de bitmap!", 0)
                         Case 2
+                            MsgBox("لا تحتوي الحافظة على صورة ", 0)
+                        Case 3
                             MsgBox("The Clipboard doesn't contain a bitmap!", 0)
                     End Select
                 End If
@@ -336,12 +336,12 @@ Partial Friend Class frmMain9
     ''' every text as it is.
     ''' </summary>
     Public Sub ChooseLNG(ByVal iL As Byte)
-        Select Case iLanguage - 1
-            Case 0
-                LNGFrancais()
+        Select Case iLanguage
             Case 1
-                LNGarabic()
+                LNGFrancais()
             Case 2
+                LNGarabic()
+            Case 3
                 LNGEnglish()
         End Select
     End Sub

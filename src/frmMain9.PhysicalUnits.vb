@@ -32,20 +32,20 @@ Partial Class frmMain9
         ' Each pass tests the row read before it: for jh = 3 this is 6 passes, testing rows Yd - 3
         ' through Yd + 2.
         For iBc = 1 To 2 * jh
-            Select Case iTpClr - 1
-                Case 0
+            Select Case iTpClr
+                Case 1
                     If pColorB < pColorBmin And pColorG < pColorGmin Then
                         minmin = Mmin : pColorBmin = pColorB : pColorGmin = pColorG : pColorRmin = pColorR
                         iRpt(iD) = pColore1.R : iGpt(iD) = pColore1.G : iBpt(iD) = pColore1.B
                         Yswap1 = Yswap : Yswap = Yd - (jh) + iBc - 1
                     End If
-                Case 1
+                Case 2
                     If pColorB < pColorBmin And pColorR < pColorRmin Then
                         minmin = Mmin : pColorBmin = pColorB : pColorGmin = pColorG : pColorRmin = pColorR
                         iRpt(iD) = pColore1.R : iGpt(iD) = pColore1.G : iBpt(iD) = pColore1.B
                         Yswap1 = Yswap : Yswap = Yd - (jh) + iBc - 1
                     End If
-                Case 2
+                Case 3
                     If pColorG < pColorGmin And pColorR < pColorRmin Then
                         minmin = Mmin : pColorBmin = pColorB : pColorGmin = pColorG : pColorRmin = pColorR
                         iRpt(iD) = pColore1.R : iGpt(iD) = pColore1.G : iBpt(iD) = pColore1.B

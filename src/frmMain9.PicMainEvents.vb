@@ -217,8 +217,8 @@ a:
             If iRechelle > 0 Then
                 ' Steps 1 to 4 store the two X-axis points and then the two Y-axis points;
                 ' RotEchelle runs only once all four are set.
-                Select Case iRechelle - 1
-                    Case 0
+                Select Case iRechelle
+                    Case 1
 
                         xEchX1 = EventArgs.X
                         yEchX1 = EventArgs.Y
@@ -229,7 +229,7 @@ a:
                         iRechelle += 1
                         Cursor = Cursors.Cross
                         ABB.Lguid.Text = sHelp13
-                    Case 1
+                    Case 2
 
                         xEchX2 = EventArgs.X
                         yEchX2 = EventArgs.Y
@@ -240,7 +240,7 @@ a:
                         iRechelle += 1
                         Cursor = Cursors.Cross
                         ABB.Lguid.Text = sHelp14
-                    Case 2
+                    Case 3
 
                         xEchY1 = EventArgs.X
                         yEchY1 = EventArgs.Y
@@ -251,7 +251,7 @@ a:
                         iRechelle += 1
                         Cursor = Cursors.Cross
                         ABB.Lguid.Text = sHelp15
-                    Case 3
+                    Case 4
 
                         xEchY2 = EventArgs.X
                         yEchY2 = EventArgs.Y
