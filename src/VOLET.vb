@@ -123,7 +123,7 @@ err_Image2B_Click:
 
 #End Region
 
-#Region "Etape=3 6ème===="
+#Region "Etape=3===="
     Private Sub Image3B_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Image3B.Click
 
         On Error GoTo err_Image3B_Click
@@ -205,7 +205,7 @@ err_Image3B_Click:
 
     End Sub
 
-#Region "Etape=4 7ème===="
+#Region "Etape=4===="
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
         ' Switches between smoothing and moving: iLissage flips between 1 and 0, and ComboBox1 is
@@ -306,7 +306,7 @@ err_Image4B_Click:
     End Sub
 #End Region
 
-#Region "Etape=8===="
+#Region "Etape=5===="
     Private Sub Image5B_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Image5B.Click
 
         On Error GoTo err_Image5B_Click
