@@ -1,8 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports VB = Microsoft.VisualBasic
-Imports System.Math
 Imports System.Drawing.Drawing2D
 Partial Friend Class frmMain9
     Inherits System.Windows.Forms.Form

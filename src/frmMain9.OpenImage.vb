@@ -1,6 +1,3 @@
-Imports Microsoft.VisualBasic
-Imports System
-Imports System.Math
 Imports System.IO
 Partial Friend Class frmMain9
     Inherits System.Windows.Forms.Form

@@ -1,4 +1,3 @@
-Imports System.Math
 Partial Friend Class frmMain9
 	Inherits System.Windows.Forms.Form
 
